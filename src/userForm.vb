@@ -1,0 +1,52 @@
+#Region "Imports statements"
+
+Imports System.Drawing.Printing
+Imports Microsoft.VisualBasic.PowerPacks
+
+#End Region 
+
+Public Class userForm
+#Region " Class variables"
+
+    Dim x, y, z As String
+    Dim N As Integer
+#End Region 
+
+#Region "Form level routines"
+
+    Private Sub userForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Icon = New Icon(Me.GetType(), "Selrovo.ico")
+        initform()
+    End Sub
+
+    Private Sub CommandOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandOK.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Commandsubmit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Commandsubmit.Click
+
+        x = ""
+        y = Textuser.Text
+        gUSERNAME = y
+
+        mycfgwrite()
+        getprofile()
+        initform()
+
+    End Sub
+
+    Private Sub initform()
+
+
+        If (gPROFILE = 2) Then
+            Labelprofile.Text = "Factory"
+        ElseIf (gPROFILE = 1) Then
+            Labelprofile.Text = "Engineering"
+        Else
+            Labelprofile.Text = "Standard"
+        End If
+    End Sub
+#End Region 
+
+
+End Class
