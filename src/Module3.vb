@@ -18,7 +18,7 @@ Module Module3
 
     Sub DEFLTRD()
 
-        gIPFILENAME = DeviceList.Item(gDEVTYPE).DeviceDefFile
+        gIPFILENAME = DeviceList(gDEVTYPE).DeviceDefFile
 
 
         ChDir(gMYDIR)
@@ -319,7 +319,7 @@ saveprog_Fin:
 
 
         If gDEVTYPE > 9 Then gDEVTYPE = 0
-        If DeviceList.Item(gDEVTYPE).DeviceTypeRef < 0 Then gDEVTYPE = 0
+        If DeviceList(gDEVTYPE).DeviceTypeRef < 0 Then gDEVTYPE = 0
         '
 CLOSENOW:
 
