@@ -75,9 +75,9 @@ Friend Class commsform
     End Sub
     Private Function OpenSerialComms() As Integer
         On Error GoTo CommsError
-        ' Str pads positive numbers with a leading space, and Right keeps only the last digit, so
-        ' mycommsport 3 gives "COM3".
-        SerialPort1.PortName = ("COM" & VB.Right(Str(mycommsport), 1))
+        ' Str pads positive numbers with a leading space, which Trim drops, so mycommsport 12
+        ' gives "COM12".
+        SerialPort1.PortName = ("COM" & Trim(Str(mycommsport)))
         SerialPort1.BaudRate = 9600
         SerialPort1.DataBits = 8
         SerialPort1.Parity = Parity.None
@@ -86,8 +86,6 @@ Friend Class commsform
         SerialPort1.DtrEnable = False
         SerialPort1.RtsEnable = True
         SerialPort1.Open()
-        ' A threshold of 1 raises DataReceived as soon as any byte arrives.
-        SerialPort1.ReceivedBytesThreshold = 1
         On Error GoTo 0
         ' Five 100 ms ticks give the port about half a second to settle before any command is
         ' sent.
@@ -217,6 +215,8 @@ ShowReply:
     End Sub
 
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
+        ' DataReceived is not raised everywhere (Mono), so each tick hands pending bytes on too.
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then serialport1rx(SerialPort1, EventArgs.Empty)
         If Not timerval > 0 Then Exit Sub
         timerval = timerval - 1
     End Sub
