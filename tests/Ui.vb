@@ -1,0 +1,96 @@
+' Test helpers: a fresh data folder as the program's current folder, and answers for the
+' modal boxes that the program's jobs raise (a message box or a file dialog), given from a timer.
+Imports WinA4P
+
+Public Module Ui
+
+    ''' <summary>Texts of the message boxes answered so far.</summary>
+    Public ReadOnly Seen As New List(Of String)
+    Private ReadOnly answers As New Queue(Of Object)
+    Private WithEvents ticker As Timer
+
+    ''' <summary>A copy of the shipped data files in a new folder, made the current folder.</summary>
+    Public Function DataFolder() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "wa4p-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim src As String = AppDomain.CurrentDomain.BaseDirectory
+        For Each f As String In Directory.GetFiles(src)
+            If f.EndsWith(".def") Or f.EndsWith(".dat") Or f.EndsWith(".txt") Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        Directory.SetCurrentDirectory(dir)
+        Seen.Clear()
+        answers.Clear()
+        Answer()
+        Return dir
+    End Function
+
+    ''' <summary>Queues answers, in order: a DialogResult for the next message box, a String
+    ''' for the next file dialog (the file name), or Nothing to cancel a file dialog.</summary>
+    Public Sub Answer(ParamArray items As Object())
+        For Each i As Object In items
+            answers.Enqueue(i)
+        Next
+        If ticker Is Nothing Then
+            ticker = New Timer With {.Interval = 50}
+            ticker.Start()
+        End If
+    End Sub
+
+    Public ReadOnly Property Pending As Integer
+        Get
+            Return answers.Count
+        End Get
+    End Property
+
+    Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.GetType().Assembly IsNot GetType(MAINFORM).Assembly Then
+                ' A box that no answer was queued for is recorded and closed with OK.
+                Dim a As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
+                Dim fileBox As Control = FindControl(f, GetType(ComboBox))
+                If f.GetType().Name.Contains("MessageBox") OrElse fileBox Is Nothing Then
+                    Seen.Add(String.Join(" ", AllText(f)))
+                    f.DialogResult = CType(a, DialogResult)
+                Else
+                    FileDialogAnswer(f, fileBox, CStr(a))
+                End If
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Sub FileDialogAnswer(f As Form, fileBox As Control, name As String)
+        If name Is Nothing Then
+            f.DialogResult = DialogResult.Cancel
+            Exit Sub
+        End If
+        fileBox.Text = name
+        For Each b As Button In AllControls(f).OfType(Of Button)()
+            If b.Text.Contains("Open") Or b.Text.Contains("Save") Then b.PerformClick() : Exit Sub
+        Next
+    End Sub
+
+    Private Function AllControls(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
+    End Function
+
+    Private Function FindControl(c As Control, t As Type) As Control
+        Return AllControls(c).FirstOrDefault(Function(x) x.GetType() Is t AndAlso x.Visible)
+    End Function
+
+    Private Function AllText(c As Control) As IEnumerable(Of String)
+        Return {c.Text}.Concat(AllControls(c).Select(Function(x) x.Text))
+    End Function
+
+    ''' <summary>Pumps messages until the condition holds or the seconds run out.</summary>
+    Public Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 20) As Boolean
+        Dim limit As Date = Now.AddSeconds(seconds)
+        Do Until cond()
+            If Now > limit Then Return False
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+        Return True
+    End Function
+
+End Module
