@@ -25,7 +25,8 @@ Public Module Ui
     End Function
 
     ''' <summary>Queues answers, in order: a DialogResult for the next message box, a String
-    ''' for the next file dialog (the file name), or Nothing to cancel a file dialog.</summary>
+    ''' for the next file dialog (the file name), "" to cancel a file dialog, or an
+    ''' Action(Of Form) for the next modal form of any kind.</summary>
     Public Sub Answer(ParamArray items As Object())
         For Each i As Object In items
             answers.Enqueue(i)
@@ -43,24 +44,30 @@ Public Module Ui
     End Property
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.GetType().Assembly IsNot GetType(MAINFORM).Assembly Then
-                ' A box that no answer was queued for is recorded and closed with OK.
-                Dim a As Object = If(answers.Count > 0, answers.Dequeue(), DialogResult.OK)
-                Dim fileBox As Control = FindControl(f, GetType(ComboBox))
-                If f.GetType().Name.Contains("MessageBox") OrElse fileBox Is Nothing Then
-                    Seen.Add(String.Join(" ", AllText(f)))
-                    f.DialogResult = CType(a, DialogResult)
-                Else
-                    FileDialogAnswer(f, fileBox, CStr(a))
-                End If
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
+            If Not f.Modal Then Continue For
+            Dim a As Object = If(answers.Count > 0, answers.Peek(), Nothing)
+            If TypeOf a Is Action(Of Form) Then
+                answers.Dequeue()
+                CType(a, Action(Of Form))(f)
                 Exit Sub
             End If
+            ' The program's own dialogs wait for an action; a box or file dialog takes the rest.
+            If f.GetType().Assembly Is GetType(MAINFORM).Assembly Then Continue For
+            Dim fileBox As Control = AllControls(f).OfType(Of ComboBox)().FirstOrDefault(Function(c) c.Visible AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
+            If f.GetType().Name.Contains("MessageBox") OrElse fileBox Is Nothing Then
+                Seen.Add(BoxText(f))
+                ' A box that no answer was queued for is recorded and closed with OK.
+                f.DialogResult = If(answers.Count > 0, CType(answers.Dequeue(), DialogResult), DialogResult.OK)
+            Else
+                FileDialogAnswer(f, fileBox, CStr(If(answers.Count > 0, answers.Dequeue(), "")))
+            End If
+            Exit Sub
         Next
     End Sub
 
     Private Sub FileDialogAnswer(f As Form, fileBox As Control, name As String)
-        If name Is Nothing Then
+        If name = "" Then
             f.DialogResult = DialogResult.Cancel
             Exit Sub
         End If
@@ -74,12 +81,10 @@ Public Module Ui
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(AllControls(x)))
     End Function
 
-    Private Function FindControl(c As Control, t As Type) As Control
-        Return AllControls(c).FirstOrDefault(Function(x) x.GetType() Is t AndAlso x.Visible)
-    End Function
-
-    Private Function AllText(c As Control) As IEnumerable(Of String)
-        Return {c.Text}.Concat(AllControls(c).Select(Function(x) x.Text))
+    ' Mono's message box draws its text itself, from a private field.
+    Private Function BoxText(f As Form) As String
+        Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
     End Function
 
     ''' <summary>Pumps messages until the condition holds or the seconds run out.</summary>
