@@ -491,15 +491,16 @@ EventExitSub:
         'the lower starting frequency is used for the other
         'starting frequency
         If initcomplete = 0 Then Exit Sub
+        If Combofrange.SelectedIndex = gVIEWORDER Then Exit Sub 'no change of range
 
         'Check is previous values of frequency range need erasing
-        If Combofrange.SelectedIndex <> gVIEWORDER And gtvCHINCEN = 0 Then
+        If gtvCHINCEN = 0 Then
             x = "Warning - changing frequency range will cause "
             x = x & "channel frequencies to be erased."
             discard = MsgBox(x, MsgBoxStyle.OkCancel)
             If discard <> vbOK Then
-                ' As with the other combos, putting the index back re-enters this handler with no
-                ' change, so nothing is erased.
+                ' Putting the index back re-enters this handler, which stops at the no-change test
+                ' above, so nothing is erased.
                 Combofrange.SelectedIndex = gVIEWORDER
                 Exit Sub
             End If

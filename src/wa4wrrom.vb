@@ -206,7 +206,7 @@ Module wa4wrrom
         If gtvECEN <> 0 Then
             ROMDAT(0, 7, 0) = ROMDAT(0, 7, 0) Or 32
         End If
-        ROMDAT(0, 7, 13) = CShort(gtvSYSID And 16842496) / 256
+        ROMDAT(0, 7, 13) = CInt(gtvSYSID And 16842496) / 256
         ROMDAT(0, 7, 14) = gtvSYSID And 255
         ROMDAT(0, 7, 15) = gtvSYSADDR
 

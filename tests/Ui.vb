@@ -8,6 +8,7 @@ Public Module Ui
     Public ReadOnly Seen As New List(Of String)
     Private ReadOnly answers As New Queue(Of Object)
     Private WithEvents ticker As Timer
+    Private ReadOnly acted As New HashSet(Of Form)
 
     ''' <summary>A copy of the shipped data files in a new folder, made the current folder.</summary>
     Public Function DataFolder() As String
@@ -45,11 +46,13 @@ Public Module Ui
 
     Private Sub ticker_Tick(sender As Object, e As EventArgs) Handles ticker.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
-            If Not f.Modal Then Continue For
+            If Not f.Modal OrElse acted.Contains(f) Then Continue For
             Dim a As Object = If(answers.Count > 0, answers.Peek(), Nothing)
             If TypeOf a Is Action(Of Form) Then
+                ' Run from the form's own message loop, so that boxes it raises are answered too.
                 answers.Dequeue()
-                CType(a, Action(Of Form))(f)
+                acted.Add(f)
+                f.BeginInvoke(a, f)
                 Exit Sub
             End If
             ' The program's own dialogs wait for an action; a box or file dialog takes the rest.
@@ -86,6 +89,11 @@ Public Module Ui
         Dim field = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         Return If(field Is Nothing, f.Text, CStr(field.GetValue(f)))
     End Function
+
+    ''' <summary>Raises a control's Leave event, as moving the focus away does.</summary>
+    Public Sub Leave(c As Control)
+        GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
 
     ''' <summary>Pumps messages until the condition holds or the seconds run out.</summary>
     Public Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 20) As Boolean
