@@ -27,7 +27,8 @@ Public Module Ui
 
     ''' <summary>Queues answers, in order: a DialogResult for the next message box, a String
     ''' for the next file dialog (the file name), "" to cancel a file dialog, or an
-    ''' Action(Of Form) for the next modal form of any kind.</summary>
+    ''' Action(Of Form) for the next modal form of any kind, or a Func(Of Form, Boolean) asked at
+    ''' each tick until it returns True.</summary>
     Public Sub Answer(ParamArray items As Object())
         For Each i As Object In items
             answers.Enqueue(i)
@@ -48,7 +49,10 @@ Public Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If Not f.Modal OrElse acted.Contains(f) Then Continue For
             Dim a As Object = If(answers.Count > 0, answers.Peek(), Nothing)
-            If TypeOf a Is Action(Of Form) Then
+            If TypeOf a Is Func(Of Form, Boolean) Then
+                ' Answered once it returns True, for a form that works while it is shown.
+                If CType(a, Func(Of Form, Boolean))(f) Then answers.Dequeue() : Exit Sub
+            ElseIf TypeOf a Is Action(Of Form) Then
                 ' Run from the form's own message loop, so that boxes it raises are answered too.
                 answers.Dequeue()
                 acted.Add(f)
@@ -61,9 +65,9 @@ Public Module Ui
             If f.GetType().Name.Contains("MessageBox") OrElse fileBox Is Nothing Then
                 Seen.Add(BoxText(f))
                 ' A box that no answer was queued for is recorded and closed with OK.
-                f.DialogResult = If(answers.Count > 0, CType(answers.Dequeue(), DialogResult), DialogResult.OK)
+                f.DialogResult = If(TypeOf a Is DialogResult, CType(answers.Dequeue(), DialogResult), DialogResult.OK)
             Else
-                FileDialogAnswer(f, fileBox, CStr(If(answers.Count > 0, answers.Dequeue(), "")))
+                FileDialogAnswer(f, fileBox, If(TypeOf a Is String, CStr(answers.Dequeue()), ""))
             End If
             Exit Sub
         Next

@@ -1,0 +1,28 @@
+' Test helper: the radio stand-in (stubs/radio) joined by socat to a pseudo-terminal linked as
+' COMn in the program's current folder.
+Public Class RadioLink
+    Implements IDisposable
+
+    Private ReadOnly socat As Process
+    Public ReadOnly Link As String
+
+    ''' <summary>Starts the stand-in with its arguments; with no product, the line has no radio.</summary>
+    Public Sub New(port As Integer, product As String, ParamArray args As String())
+        Link = Path.Combine(Directory.GetCurrentDirectory(), "COM" & port)
+        Dim exe As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/radio/bin/Release/net48/radio.exe"))
+        Dim peer As String = If(product = "", "sleep 600", "mono " & exe & " " & product & " " & String.Join(" ", args))
+        Dim psi As New ProcessStartInfo("socat", "PTY,link=" & Link & ",raw,echo=0 EXEC:""" & peer & """") With {.UseShellExecute = False}
+        ' The program's process needs the ioctl library; the stand-in's does not.
+        psi.EnvironmentVariables.Remove("LD_PRELOAD")
+        socat = Process.Start(psi)
+        Ui.WaitFor(Function() File.Exists(Link), 10)
+        Threading.Thread.Sleep(300)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not socat.HasExited Then socat.Kill()
+        socat.WaitForExit()
+        File.Delete(Link)
+    End Sub
+
+End Class
