@@ -17,7 +17,7 @@ Public Class SerialCommsTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        m.Dispose()
+        Ui.CloseAll()
         If radio IsNot Nothing Then radio.Dispose()
     End Sub
 

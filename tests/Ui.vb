@@ -99,6 +99,24 @@ Public Module Ui
         GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Closes the comms port and disposes every open form, the main window's too.</summary>
+    Public Sub CloseAll()
+        CloseComms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>Runs work once, ms milliseconds from now, from the message loop.</summary>
+    Public Sub Later(ms As Integer, work As Action)
+        Dim t As New Timer With {.Interval = ms}
+        AddHandler t.Tick, Sub()
+                               t.Dispose()
+                               work()
+                           End Sub
+        t.Start()
+    End Sub
+
     ''' <summary>Pumps messages until the condition holds or the seconds run out.</summary>
     Public Function WaitFor(cond As Func(Of Boolean), Optional seconds As Integer = 20) As Boolean
         Dim limit As Date = Now.AddSeconds(seconds)

@@ -2,18 +2,21 @@
 ' of the serial protocol on its standard input and output (socat joins them to a pseudo-terminal
 ' linked as COMn). Written from the program's callers (CommsCommands.vb, commsform.vb, calform.vb,
 ' Cwgenform.vb, Rssimonform.vb).
-'   radio PRODUCT [eeprom=FILE] [flash=FILE] [rssi=DBM] [bl=X4]
+'   radio PRODUCT [eeprom=FILE] [flash=FILE] [rssi=DBM] [rssiN=DBM ...] [bl=X4]
 ' PRODUCT is the name it answers )C with (ZRT450, ZRT485, ...). eeprom= names a file in the
 ' program's .dat/.def layout that holds its 2 KiB image: read at start when it exists (else a blank
 ' image with valid checksums) and written back after each change. flash= names a file that gets its
 ' 64 KiB flash after each page the bootloader writes. rssi= is the level at its antenna in dBm
-' (default -90). bl=X4 makes its bootloader an _X4_ one with a 256-byte buffer instead of HS4.
+' (default -90), rssiN= the level on channel N of the RSSI test. bl=X4 makes its bootloader an
+' _X4_ one with a 256-byte buffer instead of HS4.
 Module Radio
 
     Dim product As String
     Dim eepromFile As String = ""
     Dim flashFile As String = ""
     Dim rssiLevel As Integer = -90
+    ReadOnly chanLevel As New Dictionary(Of Integer, Integer)
+    Dim rssiChan As Integer = 1
     Dim blX4 As Boolean
     Dim image(&H7FF) As Integer
     Dim flash(&HFFFF) As Byte
@@ -39,6 +42,9 @@ Module Radio
                 Case "flash" : flashFile = kv(1)
                 Case "rssi" : rssiLevel = CInt(kv(1))
                 Case "bl" : blX4 = (kv(1) = "X4")
+                Case Else
+                    ' rssiN=DBM: the level on channel N.
+                    If kv(0).StartsWith("rssi") Then chanLevel(CInt(kv(0).Substring(4))) = CInt(kv(1))
             End Select
         Next
         For i As Integer = 0 To flash.Length - 1
@@ -211,7 +217,8 @@ Module Radio
             ' RSSI test: the channel comes as two hex digits; the answer is the level in dB over
             ' 1 uV as a signed byte, then the tuning offset (none).
             test = t
-            Return "(T0A" & Hx((rssiLevel + 107) And &HFF, 2) & "00"
+            If arg <> "" Then rssiChan = HexByte(arg, 0)
+            Return "(T0A" & Hx((Level() + 107) And &HFF, 2) & "00"
         End If
         If Not calbase.ContainsKey(t) Then Return "?"
         If test <> t Then
@@ -231,7 +238,7 @@ Module Radio
                 SaveImage()
         End Select
         ' The RSSI calibration reads its value from the level at the antenna.
-        If t = 9 Then testval = Math.Max(0, Math.Min(255, rssiLevel + 150))
+        If t = 9 Then testval = Math.Max(0, Math.Min(255, Level() + 150))
         Dim p As Integer = pts(calpt)
         Select Case t
             Case 8 : Return "(T08" & Hx(p, 4) & Hx(testval, 2)
@@ -239,6 +246,10 @@ Module Radio
             Case 11 : Return "(T0B0" & Hx(testval, 2)
             Case Else : Return "(T" & Hx(t, 2) & Hx(testval, 2)
         End Select
+    End Function
+
+    Function Level() As Integer
+        Return If(chanLevel.ContainsKey(rssiChan), chanLevel(rssiChan), rssiLevel)
     End Function
 
     ' )T13 then channel (2 hex, 00 for the first), power in mW (4 hex, 0000 for the image's
