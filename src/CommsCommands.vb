@@ -527,6 +527,8 @@ incorrectresp:
         fphx = ""
 
         commsform.Buttoncancel.Enabled = True
+        ' A cancel confirmed in an earlier download must not carry over into this one.
+        cancelrq = 0
 
         FileOpen(2, gFIRMFILENAME, OpenMode.Input)
 
