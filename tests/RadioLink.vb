@@ -19,6 +19,13 @@ Public Class RadioLink
         Threading.Thread.Sleep(300)
     End Sub
 
+    ''' <summary>The bytes of an image file in the program's .dat layout.</summary>
+    Public Shared Function Image(file As String) As Integer()
+        Return IO.File.ReadAllLines(file).
+            Where(Function(l) Not l.StartsWith("C") AndAlso Not l.StartsWith("*")).
+            SelectMany(Function(l) l.Split(","c)).Select(Function(h) Convert.ToInt32(h, 16)).ToArray()
+    End Function
+
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not socat.HasExited Then socat.Kill()
         socat.WaitForExit()

@@ -88,9 +88,7 @@ Public Class SerialCommsTests
         gtvTXPOWER = 200 : gtvIFPRTCL = 5 : gtvRTABEN = 1 : gtvRUTTAB(247, 6) = 33
         m.progradbut_Click(Nothing, Nothing)
         Assert.Empty(Ui.Seen)
-        Dim image As Integer() = File.ReadAllLines(Path.Combine(dir, "radio.dat")).
-            Where(Function(l) Not l.StartsWith("C") AndAlso Not l.StartsWith("*")).
-            SelectMany(Function(l) l.Split(","c)).Select(Function(h) Convert.ToInt32(h, 16)).ToArray()
+        Dim image As Integer() = RadioLink.Image(Path.Combine(dir, "radio.dat"))
         ' TX power 200 = 00C8 at 0x066; entry 247, byte 6 at 0x200 + 6 x 247 + 5 = 0x7CF.
         Assert.Equal(&HC8, image(&H67))
         Assert.Equal(33, image(&H7CF))

@@ -27,12 +27,6 @@ Public Class TestModeTests
         radio.Dispose()
     End Sub
 
-    Private Function RadioImage() As Integer()
-        Return File.ReadAllLines(Path.Combine(dir, "radio.dat")).
-            Where(Function(l) Not l.StartsWith("C") AndAlso Not l.StartsWith("*")).
-            SelectMany(Function(l) l.Split(","c)).Select(Function(h) Convert.ToInt32(h, 16)).ToArray()
-    End Function
-
     ''' <summary>Runs the steps one after another, a second apart.</summary>
     Private Shared Sub Steps(ParamArray work As Action())
         Dim n As Integer = 0
@@ -69,7 +63,7 @@ Public Class TestModeTests
         c.Commandstart.PerformClick()
         Assert.Equal({"0", "2", "TX power cal - .20W"}, seen)
         Assert.Contains("Please stop the test", Ui.Seen.Single())
-        Assert.Equal(2, RadioImage()(1))
+        Assert.Equal(2, RadioLink.Image(Path.Combine(dir, "radio.dat"))(1))
         c.Close()
         Assert.True(m.Enabled)
     End Sub

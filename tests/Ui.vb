@@ -9,16 +9,19 @@ Public Module Ui
     Private ReadOnly answers As New Queue(Of Object)
     Private WithEvents ticker As Timer
     Private ReadOnly acted As New HashSet(Of Form)
+    Private lastDir As String = ""
 
     ''' <summary>A copy of the shipped data files in a new folder, made the current folder.</summary>
     Public Function DataFolder() As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), "wa4p-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
+        Directory.CreateDirectory(Path.Combine(dir, conDATFILEDIR))
         Dim src As String = AppDomain.CurrentDomain.BaseDirectory
         For Each f As String In Directory.GetFiles(src)
             If f.EndsWith(".def") Or f.EndsWith(".dat") Or f.EndsWith(".txt") Then File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
         Directory.SetCurrentDirectory(dir)
+        If lastDir <> "" Then Directory.Delete(lastDir, True)
+        lastDir = dir
         Seen.Clear()
         answers.Clear()
         Answer()
