@@ -26,7 +26,6 @@ Module Radio
     Dim test As Integer
     Dim calpt As Integer
     Dim testval As Integer
-    Dim carrierOn As Boolean
     ' Where each calibrated test keeps its stored values (one byte a point, outside every
     ' checksummed range) and its calibration points: TX power in mW, RSSI in dB over 1 uV.
     ReadOnly calbase As New Dictionary(Of Integer, Integer) From {{2, 0}, {8, 1}, {9, 8}, {11, &H10}}
@@ -209,7 +208,7 @@ Module Radio
         Dim t As Integer = HexByte(c, 2)
         Dim arg As String = c.Substring(4)
         If t = 0 Then
-            test = 0 : carrierOn = False
+            test = 0
             Return "*"
         End If
         If t = &H13 Then Return Carrier(arg)
@@ -260,7 +259,6 @@ Module Radio
         If chan = 0 Then chan = 1
         Dim pwr As Integer = Convert.ToInt32(arg.Substring(2, 4), 16)
         If pwr = 0 Then pwr = image(&H66) * 256 + image(&H67)
-        carrierOn = True
         test = &H13
         Return "(T13" & Hx(chan, 2) & Hx(pwr, 4)
     End Function
