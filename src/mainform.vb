@@ -253,13 +253,16 @@ Friend Class MAINFORM
 	End Sub
 	'---------------------------------------------------------------------------------------
 	' Procedure : MAINFORM_Activated
-	' Purpose   : repaint the form on activation
+	' Purpose   : repaint the form on activation, and when a dialog or tool form enables it
+	'             again (Mono raises Activated only once, at start)
 	'
 	'---------------------------------------------------------------------------------------
 	'
-    Private Sub MAINFORM_Activated(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Activated
+    Private Sub MAINFORM_Activated(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Me.Activated, Me.EnabledChanged
 
         Dim lMSG As Integer
+
+        If Not Enabled Then Exit Sub
 
         'show if variable stack error
         If slayer <> 1 Then

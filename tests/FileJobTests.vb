@@ -168,7 +168,6 @@ Public Class FileJobTests
         ' Ctrl+U reaches the main window as character 21.
         m.GetType().GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
             Invoke(m, {New KeyPressEventArgs(ChrW(21))})
-        m.newbut_Click(Nothing, Nothing)
         Return profile
     End Function
 
