@@ -153,7 +153,8 @@ CommsErrorExit:
     End Sub
 
     Private Sub ButtonHide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHide.Click
-        Me.Visible = False
+        ' Shown modal (Verify over the serial line), Hide ends the dialog and gives the main window back.
+        If Modal Then Me.DialogResult = DialogResult.Cancel Else Me.Visible = False
     End Sub
 
     Private Sub commsform_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed

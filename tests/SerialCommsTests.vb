@@ -35,7 +35,7 @@ Public Class SerialCommsTests
                    Dim c As commsform = TryCast(f, commsform)
                    If c Is Nothing OrElse c.Labelcomms.Text <> "Comms Idle" OrElse c.Labelcsum.Text = "" Then Return False
                    labels.AddRange({c.Labelvers.Text, c.Labelcompat.Text, c.Labeldevice.Text, c.Labelvariant.Text, c.Labelcsum.Text})
-                   c.Close()
+                   c.ButtonHide.PerformClick()
                    Return True
                End Function
     End Function
@@ -48,6 +48,7 @@ Public Class SerialCommsTests
         m.verifybut.PerformClick()
         Assert.Equal({"Firmware Version 2.1", "Compatibility Code 03", "Device Type ZRT450", "Variant - standard", "Checksum - 0000"}, labels)
         Assert.Empty(Ui.Seen)
+        Assert.True(m.Enabled)
     End Sub
 
     <Fact>
