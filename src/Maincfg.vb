@@ -48,6 +48,9 @@ Friend Class Maincfg
         If checkvars() Then Exit Sub
         slayer = slayer - 1
         loadgtvs()
+        ' Close validates every child control (Mono); with initcomplete at 0 no handler stores
+        ' its box over the restored values.
+        initcomplete = 0
         Me.Close()  'exit main menu
 
     End Sub

@@ -28,19 +28,23 @@ Public Class EditDialogTests
                                        f.Combolcktim.SelectedIndex = 29
                                        f.Combocsovr.SelectedIndex = 1
                                        f.Combotopchan.SelectedIndex = 4
+                                       f.Combotxpwr.Text = "0.25"
                                        f.CmndOK.PerformClick()
                                    End Sub))
         m.maincfgbut_Click(Nothing, Nothing)
+        Assert.Equal("0.250W", m.Labelpower.Text)
         WRROM()
         Assert.Equal(30, ROMDAT(0, 7, 5))
         Assert.Equal(1, ROMDAT(0, 6, 5))
         Assert.Equal(6, ROMDAT(0, 6, 1))
         Ui.Answer(Edit(Of Maincfg)(Sub(f)
                                        f.Combolcktim.SelectedIndex = 0
+                                       f.Combotxpwr.Text = "0.7"
                                        f.CmndCANCEL.PerformClick()
                                    End Sub), DialogResult.Yes)
         m.maincfgbut_Click(Nothing, Nothing)
         Assert.Equal(30, gtvLCKTIM)
+        Assert.Equal(250, gtvTXPOWER)
         Assert.Equal(1, slayer)
     End Sub
 
