@@ -325,8 +325,8 @@ Friend Class Cwgenform
     Private Sub initform()
 
         Labelcarrier.Text = "Carrier OFF"
-        'UPGRADE_WARNING: Color constant was updated Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="0ACE89F0-4F41-4C64-9A9E-4BF98D55C90D"'
-        Labelcarrier.BackColor = System.Drawing.ColorTranslator.FromOle(&H8000000F)
+        ' The button face colour (VB6's &H8000000F, which Mono's FromOle does not translate).
+        Labelcarrier.BackColor = System.Drawing.SystemColors.Control
         Commandstart.Enabled = True
 
         ComboBoxMod.Enabled = True
