@@ -32,6 +32,8 @@ Module Module2
 		' Read Program Section - abort if checksum error
 		
 		
+		' An error from an earlier read must not stop this one.
+		suberr = 0
 		CHECKSUM = 0
 		' The bytes must sum to &HFF modulo 256. Each address splits into page, row and column, so
 		' &H1C3 reads ROMDAT(1, 12, 3).
@@ -45,8 +47,7 @@ Module Module2
 		Else
 			x = "Program Area Checksum Error"
 			discard = MsgBox(x, MsgBoxStyle.Exclamation)
-			' Nothing has been decoded yet, so shared settings keep their old values. This sub
-			' only ever sets suberr to 1, never back to 0.
+			' Nothing has been decoded yet, so shared settings keep their old values.
 			suberr = 1
 			Exit Sub
 		End If
@@ -424,6 +425,7 @@ CHNXT:
 		
 		' Read Routing Table - abort if checksum error
 		
+		suberr = 0
 		CHECKSUM = 0
 		For ADDR = &H200 To &H7FF
 			ROM = Int(ADDR / 256)

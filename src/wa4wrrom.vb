@@ -14,6 +14,7 @@ Module wa4wrrom
         Dim UHILF, VHILF As Boolean
         UHILF = False
         VHILF = False
+        suberr = 0
         ' Every byte not written below must read as zero, and many bytes are built by ORing flags
         ' into what is already there, so this clear has to come first. It also wipes the routing
         ' table area, so wrrtab has to run after WRROM.

@@ -102,6 +102,27 @@ Public Class SerialCommsTests
     End Sub
 
     <Fact>
+    Public Sub AfterAChecksumErrorReadRadioFromAGoodRadioShowsItsValues()
+        gtvTXPOWER = 750
+        Dim good As String = ImageFile()
+        ' A byte of the program area (0x60-0x1FF) changed after the check value was made.
+        ROMDAT(0, 8, 0) = ROMDAT(0, 8, 0) Xor 1
+        gOPFILENAME = Path.Combine(dir, "bad.dat")
+        saveprog()
+        radio = New RadioLink(1, "ZRT450", "eeprom=" & gOPFILENAME)
+        Ui.Answer(DialogResult.Yes)
+        m.newbut_Click(Nothing, Nothing)
+        m.readradbut_Click(Nothing, Nothing)
+        Assert.Equal("Program Area Checksum Error", Ui.Seen.Last())
+        Assert.Equal("0.500W", m.Labelpower.Text)
+        radio.Dispose()
+        radio = New RadioLink(1, "ZRT450", "eeprom=" & good)
+        m.readradbut_Click(Nothing, Nothing)
+        Assert.Equal("0.750W", m.Labelpower.Text)
+        Assert.Equal(2, Ui.Seen.Count)
+    End Sub
+
+    <Fact>
     Public Sub TheChosenPortIsTheOneOpened()
         radio = New RadioLink(12, "ZRT450", "eeprom=" & ImageFile())
         mycommsport = 12
