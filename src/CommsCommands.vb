@@ -592,8 +592,8 @@ incorrectresp:
                 GoTo avnxtga
             End If
 
-            'block not completely blank
-            If Not (ERRSTRING = "") Then GoTo avpend
+            'block not completely blank; a bad record in the file ends it as a programming error
+            If Not (ERRSTRING = "") Then GoTo avperr
 
             commsform.Labelcomms.Text = "Programming page " & Format(MEMPAGE, "")
 

@@ -59,6 +59,19 @@ Public Class FirmwareTests
     End Sub
 
     <Fact>
+    Public Sub ABadRecordOnTheSecondPageIsAProgrammingError()
+        HexFile("bad.hex", New Dictionary(Of Integer, Integer) From {{0, 40}, {&H150, 64}})
+        Dim f As String = Path.Combine(dir, "bad.hex")
+        Dim lines As String() = File.ReadAllLines(f)
+        Dim i As Integer = Array.FindIndex(lines, Function(l) l.StartsWith(":100160"))
+        lines(i) = lines(i).Substring(0, lines(i).Length - 2) & ((Convert.ToInt32(lines(i).Substring(lines(i).Length - 2), 16) + 1) And &HFF).ToString("X2")
+        File.WriteAllLines(f, lines)
+        Ui.Answer(f)
+        m.firmdnldbut.PerformClick()
+        Assert.Equal({"Error encountered during programming"}, Ui.Seen)
+    End Sub
+
+    <Fact>
     Public Sub CancelDuringADownloadAsksThenStops()
         Dim blocks As New Dictionary(Of Integer, Integer)
         For page As Integer = 0 To 30
