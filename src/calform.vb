@@ -473,8 +473,7 @@ Friend Class Calform
             System.Windows.Forms.Application.DoEvents()
             If flagstop <> 0 Then
                 flagstop = 0
-                stoptest()
-                Exit Do
+                If stoptest() Then Exit Do
             End If
         Loop
         testno = 0
@@ -678,8 +677,7 @@ Process:
                 'Command['Stop'button]
                 If flagstop <> 0 Then
                     flagstop = 0
-                    stoptest()
-                    Exit Do
+                    If stoptest() Then Exit Do
                 End If
             Loop
             Exit Do
@@ -840,8 +838,7 @@ SkipNext:
                 'Command['Stop'button]
                 If flagstop <> 0 Then
                     flagstop = 0
-                    stoptest()
-                    Exit Do
+                    If stoptest() Then Exit Do
                 End If
             Loop
             Exit Do
@@ -1002,8 +999,7 @@ SkipNext:
                 'Command['Stop'button]
                 If flagstop <> 0 Then
                     flagstop = 0
-                    stoptest()
-                    Exit Do
+                    If stoptest() Then Exit Do
                 End If
             Loop
             Exit Do
@@ -1101,8 +1097,7 @@ SkipNext:
             'Command['Stop'button]
             If flagstop <> 0 Then
                 flagstop = 0
-                stoptest()
-                Exit Do
+                If stoptest() Then Exit Do
             End If
         Loop
 EndTest:
@@ -1260,8 +1255,7 @@ SkipNext:
                 'Command['Stop'button]
                 If flagstop <> 0 Then
                     flagstop = 0
-                    stoptest()
-                    Exit Do
+                    If stoptest() Then Exit Do
                 End If
             Loop
             Exit Do
@@ -1359,8 +1353,7 @@ SkipNext:
             'Command['Stop'button]
             If flagstop <> 0 Then
                 flagstop = 0
-                stoptest()
-                Exit Do
+                If stoptest() Then Exit Do
             End If
         Loop
 EndTest:
@@ -1484,8 +1477,7 @@ SkipNext:
                 'Command['Stop'button]
                 If flagstop <> 0 Then
                     flagstop = 0
-                    stoptest()
-                    Exit Do
+                    If stoptest() Then Exit Do
                 End If
                 'Get RSSI and frequency offset values
                 timerval = 2
@@ -1561,8 +1553,7 @@ SkipNext:
             'Command['Stop'button]
             If flagstop <> 0 Then
                 flagstop = 0
-                stoptest()
-                Exit Do
+                If stoptest() Then Exit Do
             End If
             'Get RSSI and frequency offset values
             timerval = 2
@@ -1643,8 +1634,7 @@ EndTest:
             'Command['Stop'button]
             If flagstop <> 0 Then
                 flagstop = 0
-                stoptest()
-                Exit Do
+                If stoptest() Then Exit Do
             End If
             'Get voltage and temperature values
             timerval = 2
@@ -1772,11 +1762,11 @@ EndTest:
     End Sub
     Private Function storecheck() As Boolean
         Dim v As Integer
-        ' Only asks when Store is enabled and changeflag is -1; in every other case Next and Stop
+        ' Only asks when Store is enabled and changeflag is set; in every other case Next and Stop
         ' proceed.
         storecheck = True
         If Commandstore.Enabled = False Then Exit Function
-        If changeflag <> -1 Then Exit Function
+        If changeflag = 0 Then Exit Function
         Dim st As String
         st = "You did not store the last adjustment, do you wish to continue ?"
         v = MsgBox(st, MsgBoxStyle.YesNo)
@@ -1787,16 +1777,18 @@ EndTest:
         End If
     End Function
     '
-    Private Sub stoptest()
+    ' False when the user stays on the point to store the last adjustment; the test goes on.
+    Private Function stoptest() As Boolean
         Dim st, r As String
         '
-        If storecheck = False Then Exit Sub
+        If storecheck = False Then Exit Function
+        stoptest = True
         ' The test number is cleared before the reset, and "*" is the only reply taken as success.
         testno = 0
         st = ")T00"
         r = CommsCommands.cmndreply(st)
         ' Any other reply is only reported. The test is still treated as stopped.
-        If r = "*" Then Exit Sub
+        If r = "*" Then Exit Function
         MsgBox("Device did not reset correctly.", MsgBoxStyle.Exclamation)
-    End Sub
+    End Function
 End Class

@@ -69,6 +69,35 @@ Public Class TestModeTests
     End Sub
 
     <Fact>
+    Public Sub NextOrStopAfterAnUnstoredAdjustmentAsksFirst()
+        gUSERNAME = "Supervisor" : getprofile()
+        Dim c As Calform = Global.WinA4P.My.MyProject.Forms.Calform
+        Dim seen As New List(Of String)
+        m.calbut_Click(Nothing, Nothing)
+        c.Optiontxpow.Checked = True
+        Steps(Sub() c.HScrollBar1.Value += 2,
+              Sub()
+                  Ui.Answer(DialogResult.No)
+                  c.commandnext.PerformClick()
+              End Sub,
+              Sub()
+                  Ui.Answer(DialogResult.No)
+                  c.Commandstop.PerformClick()
+              End Sub,
+              Sub()
+                  seen.Add(c.Labelwarning.Text & " " & c.Labelval.Text)
+                  Ui.Answer(DialogResult.Yes)
+                  c.Commandstop.PerformClick()
+              End Sub)
+        c.Commandstart.PerformClick()
+        Assert.Equal({"TX power cal - .10W 2"}, seen)
+        Assert.Equal(3, Ui.Seen.Where(Function(s) s.Contains("You did not store the last adjustment")).Count())
+        Assert.Equal(0, RadioLink.Image(Path.Combine(dir, "radio.dat"))(1))
+        c.Close()
+        Assert.True(m.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub StandardProfileGetsNoStore()
         Dim c As Calform = Global.WinA4P.My.MyProject.Forms.Calform
         Dim store As Boolean = True
