@@ -288,7 +288,8 @@ checkfreq2:
 			End If
 		End If
 
-		XX = CInt(VB.Val(x) * 1000000.0#)
+		' An entry too large for an Integer counts as Integer.MaxValue, which is out of range.
+		XX = CInt(Math.Min(VB.Val(x) * 1000000.0#, Integer.MaxValue))
 		If (XX >= gRXFREQMIN) And (XX <= gTXFREQMAX) Then
 		Else
 			x = "Frequency is outside selected frequency range"

@@ -309,13 +309,13 @@ Friend Class Cwgenform
         ComboBoxMod.Items.Clear()
         ComboBoxMod.Items.Add("Off")
         ComboBoxMod.Items.Add("Default")
-        ' Only these device types get the two extra modulation entries and a preset selection. The
-        ' others start with nothing selected.
+        ' Only these device types get the two extra modulation entries. Every type starts on "Off",
+        ' so the start frame always carries its modulation digit.
         If gDEVTYPE = -1 Or gDEVTYPE = 3 Or gDEVTYPE = 2 Then
             ComboBoxMod.Items.Add("1kHz sine")
             ComboBoxMod.Items.Add("50Hz square")
-            ComboBoxMod.SelectedIndex = 0
         End If
+        ComboBoxMod.SelectedIndex = 0
 
 
         initcomplete = 1

@@ -197,8 +197,8 @@ cbts1:
 		For N = 1 To Len(x)
 			If Mid$(x, N, 1) < "0" Or Mid$(x, N, 1) > "9" Then GoTo snid_bad
 		Next N
+		If Val(x) < 0 Or Val(x) > 65535 Then GoTo snid_bad
 		N = CInt(Val(x))
-		If N < 0 Or N > 65535 Then GoTo snid_bad
 		gtvSYSID = N
 		Exit Sub
 snid_bad:
@@ -251,8 +251,8 @@ snid_bad:
 	Private Sub Combominpsave_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combominpsave.SelectedIndexChanged
 		gtvSRPSMIN = Combominpsave.SelectedIndex
 		' Under protocol 11 this value is the radio address, and the repeater box is only enabled
-		' when it is not 0.
-		If gtvIFPRTCL = 11 Then initform()
+		' when it is not 0. initform itself sets this list, and then is not run again inside itself.
+		If gtvIFPRTCL = 11 And initcomplete = 1 Then initform()
 	End Sub
 	Private Sub Combomaxpsave_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combomaxpsave.SelectedIndexChanged
 		gtvSRPSMAX = Combomaxpsave.SelectedIndex

@@ -219,8 +219,8 @@ EventExitSub:
 
         ' The MHz text becomes Hz in an Integer, so "456.025" gives 456025000. Val gives 0 for
         ' text that is not a number, and checksttf then judges that 0 like any other value. An
-        ' entry above 2147.483647 MHz does not fit in an Integer and raises an overflow.
-        XX = Val(Textrxsttf.Text) * 1000000
+        ' entry beyond what an Integer holds is taken as its nearest limit, which checksttf rejects.
+        XX = Math.Max(Math.Min(Val(Textrxsttf.Text) * 1000000, Integer.MaxValue), Integer.MinValue)
         If checksttf() Then
             ' On rejection the box is reset to the range minimum, not to the previous entry, and
             ' gtvRXOFFSET keeps its old value. Focus returns here, so the next Leave checks the
@@ -268,7 +268,7 @@ EventExitSub:
     '**********************************************
     Private Sub txsttfserv()
 
-        XX = Val(Texttxsttf.Text) * 1000000
+        XX = Math.Max(Math.Min(Val(Texttxsttf.Text) * 1000000, Integer.MaxValue), Integer.MinValue)
         If checksttf() Then
             ' A rejected TX entry is also reset to gRXFREQMIN, as the RX box is, and gtvTXOFFSET
             ' keeps its old value.

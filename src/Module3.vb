@@ -41,6 +41,8 @@ Module Module3
 2000:
         FileOpen(1, gIPFILENAME, OpenMode.Input)
 
+        ' From here on Erl gives 2010, so a damaged file is not reported as one not found.
+2010:
         Input(1, CHECK)
 
         If Left(CHECK, 1) <> "C" Then
@@ -196,7 +198,8 @@ FILEREAD_Err:
         XX = MsgBox(x)
 
         suberr = 1
-        Resume FILEREAD_Fin
+        ' The file is closed on this path too, so a later open of file number 1 succeeds.
+        Resume FILEREAD_Close
 
 FILEREAD_Fin:
         MAINFORM.ProgressBar1.Visible = False

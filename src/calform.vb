@@ -111,12 +111,12 @@ Friend Class Calform
             teststart()
             e.Handled = True
         End If
-        ' U/D change the bar by one within the current range. ValueChanged then passes the new
-        ' value on as testvalrq.
-        If HScrollBar1.Enabled And e.KeyCode = System.Windows.Forms.Keys.U Then
+        ' U/D change the bar by one within the current range, only while the bar is shown.
+        ' ValueChanged then passes the new value on as testvalrq.
+        If HScrollBar1.Visible And e.KeyCode = System.Windows.Forms.Keys.U Then
             If HScrollBar1.Value < maxtestval Then HScrollBar1.Value = HScrollBar1.Value + 1
         End If
-        If HScrollBar1.Enabled And e.KeyCode = System.Windows.Forms.Keys.D Then
+        If HScrollBar1.Visible And e.KeyCode = System.Windows.Forms.Keys.D Then
             If HScrollBar1.Value > mintestval Then HScrollBar1.Value = HScrollBar1.Value - 1
         End If
     End Sub

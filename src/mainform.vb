@@ -640,7 +640,10 @@ tidy:
 
                 CommsFunc = 4
                 lERR = docomms()
+                ' A failed transfer leaves the old buffer, which is then neither decoded nor saved.
+                If lERR = False Then GoTo CloseAndExit
                 RDRTAB()
+                If suberr <> 0 Then GoTo CloseAndExit
 
             End If
         End If
@@ -707,6 +710,8 @@ CloseAndExit:
 		
 		'get eeprom data
 		WRROM()
+		' A failed WRROM leaves the image partly built, so the defaults file is not written.
+		If suberr <> 0 Then Exit Sub
 		wrrtab()
 		
 		'save the file

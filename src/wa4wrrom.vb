@@ -240,8 +240,11 @@ Module wa4wrrom
             'grouped channels - no stuffing needed
 
             For CHANNUM = 0 To 31
-                ' Cleared for each channel so bytes from the previous channel never carry over.
+                ' Cleared for each channel so bytes and band flags from the previous channel never
+                ' carry over.
                 Array.Clear(SBUF, 0, SBUF.Length)
+                UHILF = False
+                VHILF = False
                 FREQ = gtvCHANDAT(CHANNUM, 0)
 
                 'Calculate setting

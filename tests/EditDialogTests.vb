@@ -24,7 +24,11 @@ Public Class EditDialogTests
 
     <Fact>
     Public Sub MainConfigurationEditsReachTheImageAndCancelRestores()
+        ' Increment mode, where the start frequency boxes take entries.
+        gtvCHINCEN = 1
         Ui.Answer(Edit(Of Maincfg)(Sub(f)
+                                       f.Textrxsttf.Text = "5000"
+                                       Ui.Leave(f.Textrxsttf)
                                        f.Combolcktim.SelectedIndex = 29
                                        f.Combocsovr.SelectedIndex = 1
                                        f.Combotopchan.SelectedIndex = 4
@@ -32,6 +36,7 @@ Public Class EditDialogTests
                                        f.CmndOK.PerformClick()
                                    End Sub))
         m.maincfgbut_Click(Nothing, Nothing)
+        Assert.Equal("Start frequency is outside selected frequency range", Ui.Seen.Single())
         Assert.Equal("0.250W", m.Labelpower.Text)
         WRROM()
         Assert.Equal(30, ROMDAT(0, 7, 5))
@@ -68,12 +73,15 @@ Public Class EditDialogTests
     Public Sub InternalModemEditsReachTheImageIncludingAHighNetworkId()
         gtvECEN = 1
         Ui.Answer(Edit(Of Intmdmform)(Sub(f)
+                                          f.Textnetid.Text = "12345678901"
+                                          Ui.Leave(f.Textnetid)
                                           f.Textnetid.Text = "40000"
                                           Ui.Leave(f.Textnetid)
                                           f.Comboaddr.SelectedIndex = 6
                                           f.Commandok.PerformClick()
                                       End Sub))
         m.intmodbut_Click(Nothing, Nothing)
+        Assert.Contains("must be in the range 0 to 65535", Ui.Seen.Single())
         Assert.Equal(40000, gtvSYSID)
         WRROM()
         Assert.Equal(&H9C, ROMDAT(0, 7, 13))
@@ -85,6 +93,11 @@ Public Class EditDialogTests
                                       End Sub), DialogResult.Yes)
         m.intmodbut_Click(Nothing, Nothing)
         Assert.Equal(7, gtvSYSADDR)
+        ' Protocol 11 with radio address 0 shows the repeater box cleared, and keeps the setting.
+        gtvIFPRTCL = 11 : gtvSRPSMIN = 0 : gtvAUTOCON = 1
+        Ui.Answer(Edit(Of Intmdmform)(Sub(f) f.Commandok.PerformClick()))
+        m.intmodbut_Click(Nothing, Nothing)
+        Assert.Equal(1, gtvAUTOCON)
     End Sub
 
     <Fact>
@@ -108,7 +121,7 @@ Public Class EditDialogTests
                                         f.Commandchadd.PerformClick()
                                         f.Textrxf.Text = "460.0125" : f.Texttxf.Text = "460.0125"
                                         f.Commandchadd.PerformClick()
-                                        f.Textrxf.Text = "500" : f.Texttxf.Text = "500"
+                                        f.Textrxf.Text = "5000" : f.Texttxf.Text = "5000"
                                         f.Commandchadd.PerformClick()
                                         f.Textrxf.Text = "458.501" : f.Texttxf.Text = "458.501"
                                         f.Commandchadd.PerformClick()

@@ -70,6 +70,21 @@ Public Class FileJobTests
     End Sub
 
     <Fact>
+    Public Sub AFileCutShortIsNotTakenForAMissingOneAndTheNextOpenWorks()
+        Dim cut As String = Path.Combine(dir, "cut.dat")
+        File.WriteAllLines(cut, File.ReadAllLines(Path.Combine(dir, "wa4pz450.def")).Where(Function(l) l <> "*END"))
+        Ui.Answer(cut)
+        m.openbut_Click(Nothing, Nothing)
+        Assert.DoesNotContain("Can't find", Ui.Seen.Single())
+        Dim good As String = Path.Combine(dir, "good.dat")
+        File.Copy(Path.Combine(dir, "wa4pz450.def"), good)
+        Ui.Answer(good)
+        m.openbut_Click(Nothing, Nothing)
+        Assert.Single(Ui.Seen)
+        Assert.Contains(good, m.Text)
+    End Sub
+
+    <Fact>
     Public Sub NewAsksAboutChangesThenReloadsTheDefaults()
         gtvTXPOWER = 750
         Ui.Answer(DialogResult.No)
@@ -92,6 +107,13 @@ Public Class FileJobTests
         m.newbut_Click(Nothing, Nothing)
         Assert.Equal(2, Ui.Seen.Count)
         Assert.Equal("0.750W", m.Labelpower.Text)
+        ' Settings that cannot be packed into the image leave the defaults file as it was.
+        Dim written As String = File.ReadAllText(Path.Combine(dir, "wa4pz450.def"))
+        gtvCHINCEN = 1 : gtvRXOFFSET = 2000000000
+        Ui.Answer(DialogResult.Yes)
+        m.saveasbut_Click(Nothing, Nothing)
+        Assert.Equal("Error in calculating RX offset", Ui.Seen.Last())
+        Assert.Equal(written, File.ReadAllText(Path.Combine(dir, "wa4pz450.def")))
     End Sub
 
     <Fact>

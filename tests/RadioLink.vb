@@ -26,7 +26,16 @@ Public Class RadioLink
             SelectMany(Function(l) l.Split(","c)).Select(Function(h) Convert.ToInt32(h, 16)).ToArray()
     End Function
 
+    ''' <summary>The radio stops answering (it is paused); the line stays open.</summary>
+    Public Sub Silence()
+        Process.Start("pkill", "-STOP -P " & socat.Id).WaitForExit()
+        silenced = True
+    End Sub
+
+    Private silenced As Boolean
+
     Public Sub Dispose() Implements IDisposable.Dispose
+        If silenced Then Process.Start("pkill", "-KILL -P " & socat.Id).WaitForExit()
         If Not socat.HasExited Then socat.Kill()
         socat.WaitForExit()
         File.Delete(Link)

@@ -84,6 +84,28 @@ Public Class SerialCommsTests
     End Sub
 
     <Fact>
+    Public Sub ARoutingTableThatDoesNotArriveIsNotTakenAsRead()
+        gtvTXPOWER = 750 : gtvIFPRTCL = 2 : gtvRTABEN = 1
+        radio = New RadioLink(1, "ZRT450", "eeprom=" & ImageFile())
+        Ui.Answer(DialogResult.Yes)
+        m.newbut_Click(Nothing, Nothing)
+        Dim watch As New Timer With {.Interval = 20}
+        AddHandler watch.Tick, Sub()
+                                   If Global.WinA4P.My.MyProject.Forms.commsform.Labelcomms.Text <> "Reading routing table" Then Exit Sub
+                                   watch.Dispose()
+                                   radio.Silence()
+                               End Sub
+        watch.Start()
+        m.readradbut_Click(Nothing, Nothing)
+        watch.Dispose()
+        Assert.Equal("Radio is not responding correctly.", Ui.Seen.Last())
+        ' What was read is not recorded as saved settings, so New asks before dropping it.
+        Ui.Answer(DialogResult.No)
+        m.newbut_Click(Nothing, Nothing)
+        Assert.Contains("Changes have been made", Ui.Seen.Last())
+    End Sub
+
+    <Fact>
     Public Sub ProgramRadioLandsInTheImageAndReadsBack()
         radio = New RadioLink(1, "ZRT450", "eeprom=" & ImageFile())
         gtvTXPOWER = 200 : gtvIFPRTCL = 5 : gtvRTABEN = 1 : gtvRUTTAB(247, 6) = 33

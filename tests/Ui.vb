@@ -57,9 +57,17 @@ Public Module Ui
                 If CType(a, Func(Of Form, Boolean))(f) Then answers.Dequeue() : Exit Sub
             ElseIf TypeOf a Is Action(Of Form) Then
                 ' Run from the form's own message loop, so that boxes it raises are answered too.
+                ' An exception is recorded as seen and ends the form, so the test goes on to fail.
                 answers.Dequeue()
                 acted.Add(f)
-                f.BeginInvoke(a, f)
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 CType(a, Action(Of Form))(f)
+                                             Catch ex As Exception
+                                                 Seen.Add(ex.Message)
+                                                 f.Dispose()
+                                             End Try
+                                         End Sub))
                 Exit Sub
             End If
             ' The program's own dialogs wait for an action; a box or file dialog takes the rest.

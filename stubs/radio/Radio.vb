@@ -252,9 +252,10 @@ Module Radio
     End Function
 
     ' )T13 then channel (2 hex, 00 for the first), power in mW (4 hex, 0000 for the image's
-    ' setting) and modulation; the answer gives the channel and power applied.
+    ' setting) and the modulation digit, without which the frame is refused; the answer gives the
+    ' channel and power applied.
     Function Carrier(arg As String) As String
-        If arg.Length < 6 Then Return "?"
+        If arg.Length < 7 Then Return "?"
         Dim chan As Integer = HexByte(arg, 0)
         If chan = 0 Then chan = 1
         Dim pwr As Integer = Convert.ToInt32(arg.Substring(2, 4), 16)
