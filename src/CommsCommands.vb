@@ -530,6 +530,9 @@ incorrectresp:
         ' A cancel confirmed in an earlier download must not carry over into this one.
         cancelrq = 0
 
+        ' A file that cannot be read to its end (empty or cut short) is a programming error, and
+        ' file number 2 is still closed at avpend.
+        On Error GoTo avperr
         FileOpen(2, gFIRMFILENAME, OpenMode.Input)
 
         Input(2, fphx)
@@ -562,7 +565,8 @@ incorrectresp:
         LASTCHAR = 0
         PREFETCH = 0
         IHBCNT = 0 : IHEND = 0
-        SIHADDR = 0
+        ' Each download starts in bank 0, whatever page-change record the last file held.
+        SIHADDR = 0 : IHPAGE = 0
         ihlinecnt = 0
         ERRSTRING = ""
 
@@ -587,12 +591,12 @@ incorrectresp:
             Call getpmblk()
 
             'check for a full blank page of progmem
-            If BLKMT = 1 Then
+            If BLKMT = 1 And ERRSTRING = "" Then
                 ' An all-blank page is neither sent nor written.
                 GoTo avnxtga
             End If
 
-            'block not completely blank; a bad record in the file ends it as a programming error
+            ' A bad record in the file ends it as a programming error, even on a page still blank
             If Not (ERRSTRING = "") Then GoTo avperr
 
             commsform.Labelcomms.Text = "Programming page " & Format(MEMPAGE, "")

@@ -69,6 +69,28 @@ Public Class FirmwareTests
         Ui.Answer(f)
         m.firmdnldbut.PerformClick()
         Assert.Equal({"Error encountered during programming"}, Ui.Seen)
+        ' A file with no data and no end record fails on a page still blank: an error too.
+        File.WriteAllText(f, ":020000040000FA" & vbCrLf)
+        Ui.Answer(f, DialogResult.Yes)
+        m.firmdnldbut.PerformClick()
+        Assert.Equal("Error encountered during programming", Ui.Seen.Last())
+    End Sub
+
+    <Fact>
+    Public Sub APageRecordInOneDownloadDoesNotShiftTheNext()
+        HexFile("banked.hex", New Dictionary(Of Integer, Integer) From {{0, 16}})
+        Dim f As String = Path.Combine(dir, "banked.hex")
+        Dim lines As List(Of String) = File.ReadAllLines(f).ToList()
+        ' A page-change record to bank 1 before the end record.
+        lines.Insert(lines.Count - 1, ":020000021000EC")
+        File.WriteAllLines(f, lines)
+        Ui.Answer(f)
+        m.firmdnldbut.PerformClick()
+        Dim expected As Byte() = HexFile("code.hex", New Dictionary(Of Integer, Integer) From {{&H300, 20}})
+        Ui.Answer(Path.Combine(dir, "code.hex"))
+        m.firmdnldbut.PerformClick()
+        Assert.Equal({"Download successful", "Download successful"}, Ui.Seen)
+        Assert.Equal(expected.Skip(&H300).Take(20), File.ReadAllBytes(flashFile).Skip(&H300).Take(20))
     End Sub
 
     <Fact>
