@@ -5,6 +5,7 @@ Public Class RadioLink
 
     Private ReadOnly socat As Process
     Public ReadOnly Link As String
+    Private silenced As Boolean
 
     ''' <summary>Starts the stand-in with its arguments; with no product, the line has no radio.</summary>
     Public Sub New(port As Integer, product As String, ParamArray args As String())
@@ -31,8 +32,6 @@ Public Class RadioLink
         Process.Start("pkill", "-STOP -P " & socat.Id).WaitForExit()
         silenced = True
     End Sub
-
-    Private silenced As Boolean
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If silenced Then Process.Start("pkill", "-KILL -P " & socat.Id).WaitForExit()
