@@ -145,7 +145,7 @@ Partial Friend Class Chanform
 		' Frequencies are stored in Hz, for example "145.5" becomes 145500000.
 		gtvCHANDAT(chlistindex, 0) = CInt(VB.Val(Textrxf.Text) * 1000000#)
         gtvCHANDAT(chlistindex, 1) = CInt(VB.Val(Texttxf.Text) * 1000000#)
-		If (gDEVTYPE = 3 Or gDEVTYPE = -1) And RadioButtonUHF.Checked Then
+		If (gDEVTYPE = conZRMT Or gDEVTYPE = -1) And RadioButtonUHF.Checked Then
 			' Column 2 holds 128 for a UHF channel and 0 otherwise; loadchlist shows "UHF" for any
 			' nonzero value.
 			gtvCHANDAT(chlistindex, 2) = 128
@@ -169,7 +169,7 @@ Partial Friend Class Chanform
 	Private Sub initform()
 		initcomplete = 0
 		loadchlist()
-		If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+		If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
 			'Beep ranges not applicable for non-fixed frequency devices
 			RadioButtonVHF.Visible = False
 			RadioButtonUHF.Visible = False
@@ -184,7 +184,7 @@ Partial Friend Class Chanform
 			x = x & "which the new channel is to be inserted and "
 			x = x & "click the 'add' button. Use the 'delete' "
 			x = x & "button to remove a highlighted entry."
-			If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+			If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 x = x & "VHF range " & VB.Int(136.0#).ToString("G3") & "MHz "
                 x = x & "to " & VB.Int(160.0#).ToString("G3") & "MHz. "
                 x = x & "UHF range " & VB.Int(380.0#).ToString("G3") & "MHz "
@@ -227,7 +227,7 @@ Partial Friend Class Chanform
 			'block added to show blank for rx frequency if transn
 			'is DISABLED in the maker's software
 			For chno = 0 To chlistsize - 1
-				If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+				If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
 					chdat = Str(chno + 1) & vbTab
 				Else
 					If gtvCHANDAT(chno, 2) = 0 Then
@@ -278,7 +278,7 @@ checkfreq2:
 
 		' For other device types, the limits already in gRXFREQMIN and gTXFREQMAX apply.
 		' gTXFREQMAX bounds both receive and transmit entries.
-		If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+		If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			If RadioButtonVHF.Checked Then
 				gRXFREQMIN = 136000000
 				gTXFREQMAX = 160000000

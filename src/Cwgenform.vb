@@ -311,7 +311,7 @@ Friend Class Cwgenform
         ComboBoxMod.Items.Add("Default")
         ' Only these device types get the two extra modulation entries. Every type starts on "Off",
         ' so the start frame always carries its modulation digit.
-        If gDEVTYPE = -1 Or gDEVTYPE = 3 Or gDEVTYPE = 2 Then
+        If gDEVTYPE = -1 Or gDEVTYPE = conZRMT Or gDEVTYPE = conZRMS Then
             ComboBoxMod.Items.Add("1kHz sine")
             ComboBoxMod.Items.Add("50Hz square")
         End If

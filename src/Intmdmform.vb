@@ -155,10 +155,10 @@ classnotinst:
 		Comboprotocol.SelectedIndex = gtvIFPRTCL
 		Exit Sub
 ok_pr2:
-		If (gDEVTYPE = 0) Or _
-		   (gDEVTYPE = 1) Or _
-		   (gDEVTYPE = 2) Or _
-		   (gDEVTYPE = 3) Or _
+		If (gDEVTYPE = conZRT450) Or _
+		   (gDEVTYPE = conZRT485) Or _
+		   (gDEVTYPE = conZRMS) Or _
+		   (gDEVTYPE = conZRMT) Or _
 		   (gDEVTYPE = -1) Then
 			If Comboprotocol.SelectedIndex = 1 Then GoTo cbts0
 			If Comboprotocol.SelectedIndex = 4 Then GoTo cbts0
@@ -348,14 +348,14 @@ snid_bad:
 			Combolod.Items.Add(Format(N * 10, "###0"))
 		Next N
 		Comboprotocol.Items.Clear()
-		' The list always has 12 rows so SelectedIndex equals the stored protocol code. Device
-		' types 0 to 3 get "-" placeholders at 1 and 4, which the protocol handler rejects with a
+		' The list always has 12 rows so SelectedIndex equals the stored protocol code. ZRT450,
+		' ZRT485, ZRMS and ZRMT get "-" placeholders at 1 and 4, which the protocol handler rejects with a
 		' beep; type -1 gets only transparent and the list is disabled.
-		If (gDEVTYPE <> 0) And _
-		   (gDEVTYPE <> 1) And _
+		If (gDEVTYPE <> conZRT450) And _
+		   (gDEVTYPE <> conZRT485) And _
 		   (gDEVTYPE <> -1) And _
-		   (gDEVTYPE <> 2) And _
-		   (gDEVTYPE <> 3) And _
+		   (gDEVTYPE <> conZRMS) And _
+		   (gDEVTYPE <> conZRMT) And _
 		   (gDEVTYPE <> -1) Then
 			Comboprotocol.Items.Add("None (transparent)")
 			Comboprotocol.Items.Add("Hayes AT")
@@ -501,11 +501,11 @@ snid_bad:
 			Checkrts.Visible = False
 		Else
 			Checkrts.Visible = True
-			' Device types 1 to 3 on RS485 (gtvIFTYP not 0) show RTS/CTS cleared and disabled,
+			' ZRT485, ZRMS and ZRMT on RS485 (gtvIFTYP not 0) show RTS/CTS cleared and disabled,
 			' keeping gtvRTSEN. Other types always allow it.
-			If (gDEVTYPE <> 1) And _
-			   (gDEVTYPE <> 2) And _
-			   (gDEVTYPE <> 3) And _
+			If (gDEVTYPE <> conZRT485) And _
+			   (gDEVTYPE <> conZRMS) And _
+			   (gDEVTYPE <> conZRMT) And _
 			   (gDEVTYPE <> -1) Then
 				Checkrts.CheckState = CType(gtvRTSEN, System.Windows.Forms.CheckState)
 				Checkrts.Enabled = True
@@ -524,7 +524,7 @@ snid_bad:
 			CheckATPMS.Visible = False
 		End If
 
-		If (gDEVTYPE = 2) Or (gDEVTYPE = 3) Or (gDEVTYPE = -1) Then
+		If (gDEVTYPE = conZRMS) Or (gDEVTYPE = conZRMT) Or (gDEVTYPE = -1) Then
 			CheckTPrg.Visible = True
 			CheckTPrg.CheckState = CType(gtvTPRG, System.Windows.Forms.CheckState)
 		Else
@@ -692,7 +692,7 @@ snid_bad:
 				Checkruttab.Visible = False
 				Commandruted.Visible = False
 		End Select
-		If (gDEVTYPE = 1) Or (gDEVTYPE = 2) Or (gDEVTYPE = 3) Or (gDEVTYPE = -1) Then
+		If (gDEVTYPE = conZRT485) Or (gDEVTYPE = conZRMS) Or (gDEVTYPE = conZRMT) Or (gDEVTYPE = -1) Then
 			frmif.Visible = True
 			Comboiftyp.Visible = True
 			Comboifhdp.Visible = True

@@ -1047,7 +1047,7 @@ txpower:  'combobox set
             End If
         End If
 
-        If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then  'not cb band only device
+        If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then  'not cb band only device
             Combochincen.SelectedIndex = gtvCHINCEN
             If gBANDEN > 1 Then  'Handset operation
                 Combochincen.Enabled = False
@@ -1064,7 +1064,7 @@ txpower:  'combobox set
 
         Combofrange.SelectedIndex = gVIEWORDER
 
-        If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             'not cb band only device
             Combofrange.Visible = True
             LabelFRange.Visible = True
@@ -1076,7 +1076,7 @@ txpower:  'combobox set
 
         ' gtvTOPCHAN must be between 2 and 80, or this index is outside the list.
         Combotopchan.SelectedIndex = gtvTOPCHAN - 2
-        If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             'not cb band only device
             If gBANDEN > 1 Then 'Handset operation
                 Combotopchan.Enabled = False
@@ -1095,14 +1095,14 @@ txpower:  'combobox set
             Combotopchan.Visible = False
         End If
 
-        If gDEVTYPE = -1 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then  'single frequency
+        If gDEVTYPE = -1 Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then  'single frequency
             Texttxsttf.Visible = False
             Labeltxsttf.Visible = False
         Else  'frequency agile device
             Texttxsttf.Visible = True
             Labeltxsttf.Visible = True
         End If
-        If gDEVTYPE = 3 Or gDEVTYPE = -1 Then  'single frequency
+        If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then  'single frequency
             Textrxsttf.Visible = False
             LabelRXSttF.Visible = False
         Else  'frequency agile device
@@ -1164,7 +1164,7 @@ txpower:  'combobox set
 
         Select Case gDEVTYPE
             'cb band only or universal unit which requires manual mode only
-            Case -1, 0, 1, 2, 3  'manual mode forced
+            Case -1, conZRT450, conZRT485, conZRMS, conZRMT  'manual mode forced
                 ' The combo is forced to index 0 for these types, but gtvOPMODE is left as it is.
                 Comboopmode.SelectedIndex = 0
                 Comboopmode.Enabled = False
@@ -1197,7 +1197,7 @@ txpower:  'combobox set
         'SET VISIBILITY OF AUDIO MUTING SWITCH CONTROLS
 
         'Audio muting is not required for AER or handset modems
-        If gDEVTYPE <> -1 And gDEVTYPE <> 0 And gDEVTYPE <> 1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> -1 And gDEVTYPE <> conZRT450 And gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             If gtvMUTEEN = 0 Then
                 Checkmuteen.CheckState = CheckState.Unchecked
             Else
@@ -1237,7 +1237,7 @@ txpower:  'combobox set
         'initialise audio response setting and set associated label
         'INITIALISE AUDIO RESPONSE SETTING AND SET ASSOCIATED LABEL
 
-        If gDEVTYPE <> -1 And gDEVTYPE <> 0 And gDEVTYPE <> 1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> -1 And gDEVTYPE <> conZRT450 And gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             If gtvEMPEN = 0 Then    'preemphasis/de-emphasis disabled
                 Optiondemp.Checked = False
                 Optionflat.Checked = True
@@ -1257,7 +1257,7 @@ txpower:  'combobox set
         Frameaudio.Visible = True   'show all audio controls
 
         Select Case gDEVTYPE
-            Case -1, 0, 1, 2, 3
+            Case -1, conZRT450, conZRT485, conZRMS, conZRMT
                 Frameaudio.Visible = False  'hide audio controls
         End Select
 

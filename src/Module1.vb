@@ -95,10 +95,9 @@ Module Module1
 	End Structure
 	
 	''' <summary>
-	''' Indices 0 to 9 give ten entries, one per device string above. conMAXDEVTYPE holds this upper
-	''' bound, so adding a device means raising both.
+	''' Indices 0 to conMAXDEVTYPE give ten entries, one per device string above.
 	''' </summary>
-	Public DeviceList(9) As StructDeviceAttributes
+	Public DeviceList(conMAXDEVTYPE) As StructDeviceAttributes
 	''' <summary>
 	''' Bounds 8, 16, 16 give 9 by 17 by 17 elements, as the upper bound is inclusive.
 	''' </summary>

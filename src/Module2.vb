@@ -81,7 +81,7 @@ Module Module2
 		gtvCHANSPAC = ROMDAT(0, 6, 2) And &H7
 		gtvTOPCHAN = ROMDAT(0, 6, 1)
 		
-		If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+		If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
 			' This builds a 17-bit offset with bit 0 of byte 8 as bit 16. For example, bytes 1,
 			' &H23 and &H45 give &H12345 = 74565.
 			X1 = Math.Abs(ROMDAT(0, 6, 8) And 1) * &H10000
@@ -279,12 +279,12 @@ Module Module2
 		gtvLOD = ROMDAT(0, 7, 7)
 		
 		gtvIFTYP = 0
-		If gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+		If gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			If ROMDAT(0, 9, 0) And &H1 Then gtvIFTYP = 1
 		End If
 		
 		gtvIFHDP = 0
-		If gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+		If gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			If ROMDAT(0, 9, 0) And &H2 Then gtvIFHDP = 1
 		End If
 		
@@ -372,10 +372,10 @@ ALLCHAN:
             ' low part. For example, &H81 and &H10 give &H110.
             X1 = Math.Abs(SBUF(0) And &H3F) * &H100
             X2 = Math.Abs(SBUF(1))
-            ' For device types 3 and -1, bit 7 of byte 4 picks the inverted side. This overwrites
+            ' For ZRMT and type -1, bit 7 of byte 4 picks the inverted side. This overwrites
             ' the shared gIFOFFSET with plus or minus 45 MHz, so the last channel with a receive
             ' frequency sets the value that stays after the read.
-            If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 If (SBUF(4) And &H80) = 0 Then
                     gIFOFFSET = 45000000
                     ' RXPOS adds counts in steps of 1024 above the 14-bit channel value.
@@ -396,7 +396,7 @@ SECCHNEL:
             If (SBUF(2) And &H80) = 0 Then GoTo CHNXT
             X1 = Math.Abs(SBUF(2) And &H3F) * &H100
             X2 = Math.Abs(SBUF(3))
-            If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 If (SBUF(4) And &H80) = 0 Then
                     TXPLLOFFSET = TXPOS * 1024
                 Else
@@ -410,7 +410,7 @@ SECCHNEL:
 
 CHNXT:
 
-            If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 If (SBUF(4) And &H80) Then
                     ' A value of 128 in column 2 marks an inverted channel. Otherwise it stays 0.
                     gtvCHANDAT(CHANNUM, 2) = 128

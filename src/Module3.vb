@@ -321,8 +321,8 @@ saveprog_Fin:
         If mycommsport > 16 Then mycommsport = 1
 
 
-        If gDEVTYPE > 9 Then gDEVTYPE = 0
-        If DeviceList(gDEVTYPE).DeviceTypeRef < 0 Then gDEVTYPE = 0
+        If gDEVTYPE > conMAXDEVTYPE Then gDEVTYPE = conZRT450
+        If DeviceList(gDEVTYPE).DeviceTypeRef < 0 Then gDEVTYPE = conZRT450
         '
 CLOSENOW:
 

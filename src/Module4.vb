@@ -199,7 +199,7 @@ Module Module4
 		gVIEWORDER = gBANDDAT(gtvBANDNO).gsVIEWORDER
 		' Forcing gBANDEN to 1 makes CHANSTUFF use the layer's own RX and TX offsets, and it skips
 		' the fixed-band checks in loadgtvs.
-		If gDEVTYPE = 3 Or gDEVTYPE = -1 Then 'SCANNING RECEIVERS HAVE A SINGLE SET OF PARAMETERS
+		If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then 'SCANNING RECEIVERS HAVE A SINGLE SET OF PARAMETERS
 			gBANDEN = 1
 			gREFMUL = 1
 			gCHANSPAC = 0 '(12.5 kHz for scanning receivers)
@@ -396,7 +396,7 @@ X1:
 			End Select
 		End If
 		
-		If gDEVTYPE = 0 Or gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+		If gDEVTYPE = conZRT450 Or gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			If gtvIFPRTCL = 1 Or gtvIFPRTCL = 4 Then
 				x = "Corrupt protocol selection corrected"
 				discard = MsgBox(x, MsgBoxStyle.Exclamation)

@@ -173,7 +173,7 @@ Friend Class Calform
         Select Case testsel
         Case conmaxpow
             'set maximum power
-            If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+            If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
                 'not T901,902,TT1100
                 tstmaxpow()
             Else
@@ -374,12 +374,12 @@ Friend Class Calform
             Optiontemppsu.Enabled = False
         End If
         'T201,504,901,7600,TT1006   [enable 2,3,4,9,10,12]
-        If gDEVTYPE = 0 Or gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 _
+        If gDEVTYPE = conZRT450 Or gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 _
          Then
             Optionmaxpow.Enabled = True
             Optiontxpow.Enabled = True
-            ' TX frequency is offered only for types 2, 3 and -1 within this group.
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            ' TX frequency is offered only for ZRMS, ZRMT and type -1 within this group.
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 Optiontxfreq.Enabled = True
             Else
                 Optiontxfreq.Enabled = False
@@ -491,7 +491,7 @@ Friend Class Calform
             Exit Sub
         End If
         'set max value depending on radio type
-        If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             'not T901,902
             maxtestval = 99
         Else
@@ -500,7 +500,7 @@ Friend Class Calform
         End If
         mintestval = 0
         'update Label with instructions
-        If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             'not T901/902
             st1 = "Frequency may only be adjusted on mid - tune. Use "
             st1 = st1 + "the slider for coarse adjustments and the up/down "
@@ -535,14 +535,14 @@ Process:
             If tunemode = "1" Then
                 'If mode = centre tune then
                 If gPROFILE <> 0 Then Commandstore.Enabled = True
-                If gDEVTYPE <> 2 And gDEVTYPE <> 3 Then commandnext.Enabled = True
+                If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT Then commandnext.Enabled = True
             Else
                 'Mode not valid
                 HScrollBar1.Visible = False
                 Commandstore.Enabled = False
                 commandnext.Enabled = True
             End If
-            If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+            If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
                 'not T901/902
                 'Get selected test number
                 If testno = 3 Then
@@ -593,7 +593,7 @@ Process:
                         MsgBox("Channels not programmed correctly for this test (1=VHF Lo, 2=VHF Hi, 3=UHF Lo, 4=UHF Hi", MsgBoxStyle.Exclamation)
                     End If
                 End If
-                If gDEVTYPE = 3 Then
+                If gDEVTYPE = conZRMT Then
                     ' Bit 128 is masked off, so only channel and tuning bits are checked: 1 is ch1
                     ' low and &H42 (66) is ch2 high.
                     bfl = BandFlags And &H7F
@@ -637,7 +637,7 @@ Process:
                     st = ldtesthdr(testno)
                     ' Most types cycle modes low -> centre -> high -> low with M, H and L. Types
                     ' 2, 3 and -1 step to the next channel with N.
-                    If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+                    If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
                         'not T901
                         If tunemode = "0" Then
                             'next mode = centre tune
@@ -691,7 +691,7 @@ Process:
         newval = edittestdat(strx)
         'Error
         If comerr Then Exit Sub
-        If gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             'not T901,902,TT1100 check length gives D and 2 chr value
             If Len(newval) < 3 Then
                 comerr = True
@@ -734,7 +734,7 @@ Process:
         st1 = st1 + "buttons for fine adjustment. When adjustment is "
         st1 = st1 + "correct press the Store button to save the value "
         st1 = st1 + "in the radio's memory."
-        If gDEVTYPE <> 2 Then st1 = st1 + "Use the Next button to step to the next channel."
+        If gDEVTYPE <> conZRMS Then st1 = st1 + "Use the Next button to step to the next channel."
         Labelinstr.Text = st1
         'process tests
 Process:
@@ -748,7 +748,7 @@ Process:
             'Set up labels according to mode setting
             showtestval()
             If gPROFILE <> 0 Then Commandstore.Enabled = True
-            If gDEVTYPE <> 2 Then commandnext.Enabled = True
+            If gDEVTYPE <> conZRMS Then commandnext.Enabled = True
             Commandquick.Enabled = False
             md = "Modulation balance"
             st1 = md + " Ch" + (BandFlags And 7).ToString
@@ -759,7 +759,7 @@ Process:
                     st1 = st1 + " VHF"
                 End If
             End If
-            If gDEVTYPE <> 2 Then
+            If gDEVTYPE <> conZRMS Then
                 'Show tuning if not T901
                 If (BandFlags And 64) Then
                     st1 = st1 + " High"
@@ -775,7 +775,7 @@ Process:
                     MsgBox("Channels not programmed correctly for this test (1=VHF Lo, 2=VHF Hi, 3=UHF Lo, 4=UHF Hi", MsgBoxStyle.Exclamation)
                 End If
             End If
-            If gDEVTYPE = 3 Then
+            If gDEVTYPE = conZRMT Then
                 Dim bfl As Integer = BandFlags And &H7F
                 If bfl <> &H1 And bfl <> &H42 Then
                     MsgBox("Channels not programmed correctly for this test (1=Low band, 2=High band", MsgBoxStyle.Exclamation)
@@ -897,7 +897,7 @@ Process:
             ' calpoint is in thousandths of a watt here, so 5000 is shown as 5 W.
             st1 = Format(calpoint / 1000, "##.#0")
             st1 = "TX power cal - " & st1 & "W"
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 'If not T901,T201
                 st1 = st1 + " Ch" + (BandFlags And 7).ToString
                 If gDEVTYPE = -1 Then
@@ -907,7 +907,7 @@ Process:
                         st1 = st1 + " VHF"
                     End If
                 End If
-                If gDEVTYPE <> 2 Then
+                If gDEVTYPE <> conZRMS Then
                     'Show tuning if not T901
                     If (BandFlags And 64) Then
                         st1 = st1 + " High"
@@ -923,7 +923,7 @@ Process:
                     MsgBox("Channels not programmed correctly for this test (1=VHF Lo, 2=VHF Hi, 3=UHF Lo, 4=UHF Hi", MsgBoxStyle.Exclamation)
                 End If
             End If
-            If gDEVTYPE = 3 Then
+            If gDEVTYPE = conZRMT Then
                 Dim bfl As Integer = BandFlags And &H7F
                 If bfl <> &H1 And bfl <> &H42 Then
                     MsgBox("Channels not programmed correctly for this test (1=Low band, 2=High band", MsgBoxStyle.Exclamation)
@@ -1018,11 +1018,11 @@ SkipNext:
             comerr = True
             Exit Sub
         End If
-        ' Payload is 4 hex digits of cal point, 2 of value and, for types 2, 3 and -1, 2 of band
+        ' Payload is 4 hex digits of cal point, 2 of value and, for ZRMS, ZRMT and -1, 2 of band
         ' flags. For example, "13884A83" gives calpoint 5000, testval 74 and BandFlags 131.
         calpoint = Val("&h" + Strings.Left(newval, 4))
         testval = Val("&h" + Mid(newval, 5, 2))
-        If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+        If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
             'T901/2,TT1100 - get band flags
             BandFlags = Val("&h" + Mid(newval, 7, 2))
         End If
@@ -1136,7 +1136,7 @@ EndTest:
         st1 = st1 + "buttons for fine adjustment. When adjustment is "
         st1 = st1 + "correct press the Store button to save the value "
         st1 = st1 + "in the radio's memory."
-        If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then _
+        If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then _
          st1 = st1 + " Use the Next button to step to the next channel."
         Labelinstr.Text = st1
         'process tests
@@ -1151,9 +1151,9 @@ Process:
             'Set up labels according to mode setting
             showtestval()
             If gPROFILE <> 0 Then Commandstore.Enabled = True
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then commandnext.Enabled = True
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then commandnext.Enabled = True
             st1 = "Internal Mod/Tx Tuning"
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 ' Low nibble 1..4 is internal mod and above 4 is mod compensation.
                 If (BandFlags And 15) <= 4 Then
                     st1 = "Internal Mod"
@@ -1173,7 +1173,7 @@ Process:
                         st1 = st1 + " VHF"
                     End If
                 End If
-                If gDEVTYPE <> 2 Then
+                If gDEVTYPE <> conZRMS Then
                     'Show tuning if not T901
                     If (BandFlags And 64) Then
                         st1 = st1 + " High"
@@ -1183,7 +1183,7 @@ Process:
                 End If
             End If
             Labelwarning.Text = st1
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 'If not T201
                 If (BandFlags And 15) <= 4 Then
                     If gDEVTYPE = -1 Then
@@ -1193,7 +1193,7 @@ Process:
                             MsgBox("Channels not programmed correctly for this test (1=VHF Lo, 2=VHF Hi, 3=UHF Lo, 4=UHF Hi", MsgBoxStyle.Exclamation)
                         End If
                     End If
-                    If gDEVTYPE = 3 Then
+                    If gDEVTYPE = conZRMT Then
                         bfl = BandFlags And &H7F
                         If bfl <> &H1 And bfl <> &H42 Then
                             MsgBox("Channels not programmed correctly for this test (1=Low band, 2=High band", MsgBoxStyle.Exclamation)
@@ -1230,7 +1230,7 @@ Process:
                     changeflag = 1
                 End If
                 'Command['Next'button]
-                If (gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1) And flagnext = 1 Then
+                If (gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1) And flagnext = 1 Then
                     flagnext = 0
                     If storecheck = False Then GoTo SkipNext
                     st = ldtesthdr(testno)
@@ -1276,7 +1276,7 @@ SkipNext:
         ' Char 1 is skipped. Chars 2-3 are the value and chars 4-5 are the band flags.
         testval = Val("&h" + Mid(newval, 2, 2))
         'T901/902,TT1100  - get band flags
-        If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then BandFlags = Val("&h" + Mid(newval, 4, 2))
+        If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then BandFlags = Val("&h" + Mid(newval, 4, 2))
     End Sub
     Private Sub tstlip()
         Dim st, st1, r, r1 As String
@@ -1415,7 +1415,7 @@ Process:
             st1 = Format(calpoint - 107, "##0")
             st1 = "RSSI cal at " & st1 & "dBm"
             st1 = st1 & "(" & Format(10 ^ (calpoint / 20), "##0.0") & "uV)"
-            If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+            If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 st1 = st1 + " Ch" + (BandFlags And 7).ToString
                 If gDEVTYPE = -1 Then
                     If (BandFlags And 128) Then
@@ -1424,7 +1424,7 @@ Process:
                         st1 = st1 + " VHF"
                     End If
                 End If
-                If gDEVTYPE <> 2 Then
+                If gDEVTYPE <> conZRMS Then
                     'Show tuning if not T901
                     If (BandFlags And 64) Then
                         st1 = st1 + " High"
@@ -1442,7 +1442,7 @@ Process:
                 End If
 
             End If
-            If gDEVTYPE = 3 Then
+            If gDEVTYPE = conZRMT Then
                 v = BandFlags And &H7F
                 If v <> &H1 And v <> &H42 Then
                     MsgBox("Channels not programmed correctly for this test (1=Low band, 2=High band", MsgBoxStyle.Exclamation)
@@ -1511,7 +1511,7 @@ SkipNext:
         calpoint = Val("&h" + Strings.Left(newval, 2))
         If calpoint > 127 Then calpoint = calpoint - 256
         testval = Val("&h" + Mid(newval, 3, 2))
-        If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+        If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
             'If not T201 - get band flags
             BandFlags = Val("&h" + Mid(newval, 5, 2))
         End If

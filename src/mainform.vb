@@ -131,73 +131,73 @@ Friend Class MAINFORM
 		Dim lInvalid As StructDeviceAttributes
 		
 		With lART
-			.DeviceTitle = "ART series"
-			.DeviceIDString = "ART400"
-			.DeviceTypeRef = -1
-			.DeviceDefFile = "wa4pa400.def"
+			.DeviceTitle = conARTDevTitle
+			.DeviceIDString = conARTDevString
+			.DeviceTypeRef = conART400
+			.DeviceDefFile = conARTDefFile
 		End With
 		
 		With lXRT
-            .DeviceTitle = "XRT series"
-			.DeviceIDString = "XRT400"
-			.DeviceTypeRef = -1
-			.DeviceDefFile = "wa4px400.def"
+            .DeviceTitle = conXRTDevTitle
+			.DeviceIDString = conXRTDevString
+			.DeviceTypeRef = conXRT400
+			.DeviceDefFile = conXRTDefFile
 		End With
 		
 		With lSRT
-            .DeviceTitle = "SRT series"
-            .DeviceIDString = "SRT450"
-            .DeviceTypeRef = -1
-            .DeviceDefFile = "wa4ps450.def"
+            .DeviceTitle = conSRTDevTitle
+            .DeviceIDString = conSRTDevString
+            .DeviceTypeRef = conSRT450
+            .DeviceDefFile = conSRTDefFile
 		End With
 		
 		With lURT
-			.DeviceTitle = "URT series"
-			.DeviceIDString = "URT500"
-			.DeviceTypeRef = -1
-			.DeviceDefFile = "wa4pu500.def"
+			.DeviceTitle = conURTDevTitle
+			.DeviceIDString = conURTDevString
+			.DeviceTypeRef = conURT500
+			.DeviceDefFile = conURTDefFile
 		End With
 		
 		With lZRT
-            .DeviceTitle = "ZRT series"
-			.DeviceIDString = "ZRT450"
-			.DeviceTypeRef = 0
-			.DeviceDefFile = "wa4pz450.def"
+            .DeviceTitle = conZRTDevTitle
+			.DeviceIDString = conZRTDevString
+			.DeviceTypeRef = conZRT450
+			.DeviceDefFile = conZRTDefFile
 		End With
 		
 		With lZRT485
-            .DeviceTitle = "ZRT RS485"
-			.DeviceIDString = "ZRT485"
-			.DeviceTypeRef = 1
-			.DeviceDefFile = "wa4pz485.def"
+            .DeviceTitle = conZRT485DevTitle
+			.DeviceIDString = conZRT485DevString
+			.DeviceTypeRef = conZRT485
+			.DeviceDefFile = conZRT485DefFile
 		End With
 		
 		With lCRX
-            .DeviceTitle = "CRX series"
-            .DeviceIDString = "CRX450"
-            .DeviceTypeRef = -1
-            .DeviceDefFile = "wa4pcrx.def"
+            .DeviceTitle = conCRXDevTitle
+            .DeviceIDString = conCRXDevString
+            .DeviceTypeRef = conCRX450
+            .DeviceDefFile = conCRXDefFile
 		End With
 		
 		With lZRMS
-            .DeviceTitle = "ZRMS series"
-			.DeviceIDString = "ZRMS"
-			.DeviceTypeRef = 2
-			.DeviceDefFile = "wa4pzrms.def"
+            .DeviceTitle = conZRMSDevTitle
+			.DeviceIDString = conZRMSDevString
+			.DeviceTypeRef = conZRMS
+			.DeviceDefFile = conZRMSDefFile
 		End With
 		
 		With lZRMD
-			.DeviceTitle = "ZRMD series"
-			.DeviceIDString = "ZRMD"
-			.DeviceTypeRef = -1
-			.DeviceDefFile = "wa4pzrmd.def"
+			.DeviceTitle = conZRMDDevTitle
+			.DeviceIDString = conZRMDDevString
+			.DeviceTypeRef = conZRMD
+			.DeviceDefFile = conZRMDDefFile
 		End With
 		
 		With lZRMT
-			.DeviceTitle = "ZRMT series"
-			.DeviceIDString = "ZRMT"
-			.DeviceTypeRef = 3
-			.DeviceDefFile = "wa4pzrmt.def"
+			.DeviceTitle = conZRMTDevTitle
+			.DeviceIDString = conZRMTDevString
+			.DeviceTypeRef = conZRMT
+			.DeviceDefFile = conZRMTDefFile
 		End With
 		
 		With lInvalid
@@ -208,7 +208,7 @@ Friend Class MAINFORM
 		End With
 		
 		'start with an empty device list
-		For X = 0 To 9
+		For X = 0 To conMAXDEVTYPE
 			' Empty slots keep DeviceTypeRef -1, so initcontrols skips them.
 			DeviceList(X) = lInvalid
 		Next X
@@ -875,7 +875,7 @@ CloseAndExit:
 		' from 0. A gap, such as refs 0, 1 and 3 with no 2, makes Insert(3) run past the item
 		' count and throw. The run keeps combo index equal to gDEVTYPE, which the selection
 		' handler relies on.
-		For X = 0 To 9
+		For X = 0 To conMAXDEVTYPE
 			If DeviceList(X).DeviceTypeRef >= 0 Then
 				Combodevtype.Items.Insert(X, DeviceList(X).DeviceTitle)
 			End If
@@ -925,7 +925,7 @@ CloseAndExit:
         End If
 
         ' identify if rssimon available
-        If gDEVTYPE <> -1 And gDEVTYPE <> -1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> -1 And gDEVTYPE <> -1 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             rssimonbut.Enabled = False
         Else
             rssimonbut.Enabled = True
@@ -1162,7 +1162,7 @@ EndSysAddr:
 		initform()
 		
 		'load commsform
-		If gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+		If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			' USBCommsEnabled records whether commsform is open, so each change of device type
 			' shows or closes it once.
 			If USBCommsEnabled = False Then

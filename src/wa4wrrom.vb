@@ -25,7 +25,7 @@ Module wa4wrrom
         '2013_01_16 REFFREQ multiplier now stored in gREFMUL (not hi byte of gRXFREQMIN
         REFFREQ = REFFREQ * gREFMUL
 
-        If gDEVTYPE <> 3 And gDEVTYPE <> -1 Then 'not A4P only
+        If gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then 'not A4P only
             If gtvCHINCEN <> 0 Then
                 N = gtvRXOFFSET
             Else
@@ -85,7 +85,7 @@ Module wa4wrrom
         End If
         ROMDAT(0, 6, 1) = gtvTOPCHAN
         ROMDAT(0, 7, 1) = 0
-        If gDEVTYPE <> -1 And gDEVTYPE <> 0 And gDEVTYPE <> 1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then 'not CDMR
+        If gDEVTYPE <> -1 And gDEVTYPE <> conZRT450 And gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then 'not CDMR
             Select Case gtvOPMODE
                 Case 2      'front channel only
                     ROMDAT(0, 7, 1) = 0
@@ -111,7 +111,7 @@ Module wa4wrrom
             ROMDAT(0, 7, 1) = ROMDAT(0, 7, 1) Or 16
         End If
         ROMDAT(0, 7, 5) = gtvLCKTIM
-        If gDEVTYPE <> -1 And gDEVTYPE <> 0 And gDEVTYPE <> 1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Then
+        If gDEVTYPE <> -1 And gDEVTYPE <> conZRT450 And gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
             If gtvEMPEN <> 0 Then ROMDAT(0, 7, 1) = ROMDAT(0, 7, 1) Or 4
             If gtvMUTEEN <> 0 Then ROMDAT(0, 7, 1) = ROMDAT(0, 7, 1) Or 8
         End If
@@ -177,7 +177,7 @@ Module wa4wrrom
         If gtvSODP <> 0 Then ROMDAT(0, 7, 2) = ROMDAT(0, 7, 2) Or 32
         If gtvSSTOP2 <> 0 Then ROMDAT(0, 7, 2) = ROMDAT(0, 7, 2) Or 128
 
-        If gDEVTYPE <> 1 And gDEVTYPE <> 2 And gDEVTYPE <> 3 And gDEVTYPE <> -1 Or gtvIFTYP = 0 Then
+        If gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Or gtvIFTYP = 0 Then
             If gtvRTSEN <> 0 Then ROMDAT(0, 7, 0) = ROMDAT(0, 7, 0) Or 64 'gtvRTSEN = 0 if not R4000 or A4P/A4P+ in UHF/VHF Mode
         End If
         ' original if gDevtype not =3 always bad in A4P Conventional
@@ -198,10 +198,10 @@ Module wa4wrrom
         ROMDAT(0, 7, 6) = gtvLID
         ROMDAT(0, 7, 7) = gtvLOD
         If gtvLBT <> 0 Then ROMDAT(0, 7, 12) = ROMDAT(0, 7, 12) Or 64
-        If gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+        If gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
             If gtvIFTYP <> 0 Then ROMDAT(0, 9, 0) = ROMDAT(0, 9, 0) Or 1
         End If
-        If gDEVTYPE = 1 Or gDEVTYPE = 2 Or gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+        If gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
             If gtvIFHDP <> 0 Then ROMDAT(0, 9, 0) = ROMDAT(0, 9, 0) Or 2
         End If
         If gtvECEN <> 0 Then
@@ -253,7 +253,7 @@ Module wa4wrrom
                 Else    'set the TX/RX and offset according to side
 
                     '****** Set RX freq
-                    If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+                    If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                         If gtvCHANDAT(CHANNUM, 2) = 0 Then  'Upper
                             ' This writes the shared gIFOFFSET, so after the loop it keeps the
                             ' sign of the last channel programmed. The flag tests below read it.
@@ -266,7 +266,7 @@ Module wa4wrrom
                             If FREQ >= 390000000 Then VHILF = True Else VHILF = False
                         End If
                     End If
-                    ' For device types 3 and -1 the base is the band value times 1024. For the
+                    ' For ZRMT and type -1 the base is the band value times 1024. For the
                     ' others RXPLLOFFSET still holds the value from the top of the routine. With
                     ' REFFREQ 6250, 150 MHz on the upper side gives (150e6 + 45e6) / 6250 = 31200,
                     ' and 31200 minus 28 * 1024 is 2528.
@@ -290,7 +290,7 @@ Module wa4wrrom
                 If FREQ = 0 Then
                     'Do not change SBUF2,3
                 Else    'set the TX/RX and offset according to side
-                    If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+                    If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                         If gtvCHANDAT(CHANNUM, 2) = 0 Then  'Upper
                             TXPLLOFFSET = UHFHI * 1024
                             If FREQ >= 148000000 Then
@@ -318,7 +318,7 @@ Module wa4wrrom
                     SBUF(3) = N And &HFF
                     SBUF(2) = CShort(N And 16842496) / 256 Or &H80
                 End If
-                If gDEVTYPE = 3 Or gDEVTYPE = -1 Then
+                If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                     If gtvCHANDAT(CHANNUM, 2) <> 0 Then SBUF(4) = SBUF(4) Or 128
                     If UHILF Then SBUF(4) = SBUF(4) Or 64
                     If VHILF Then SBUF(4) = SBUF(4) Or 32
@@ -327,7 +327,7 @@ Module wa4wrrom
                     End If
                     If REFFREQ = 5000 Then SBUF(4) = SBUF(4) Or 8
                 End If
-                If gDEVTYPE = 2 Then   'conventional
+                If gDEVTYPE = conZRMS Then   'conventional
                     If gIFOFFSET > 0 Then
                         SBUF(4) = SBUF(4) Or 16
                     Else
@@ -361,7 +361,7 @@ Module wa4wrrom
                 Else
 
                     '******* Set RX Freg Offset
-                    If gDEVTYPE = 2 Then   'conventional positive (gIFOFFSET should be positive if need)
+                    If gDEVTYPE = conZRMS Then   'conventional positive (gIFOFFSET should be positive if need)
                         If gIFOFFSET > 0 Then
                             SBUF(1) = SBUF(1) Or 16
                         Else
