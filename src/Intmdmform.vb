@@ -14,7 +14,7 @@ Friend Class Intmdmform
 		System.Windows.Forms.Application.DoEvents()
 		' Protocols 8 and 10 open SFaddrForm, all others the routing table. initform shows the
 		' button only for 2, 3, 5, 8 and 10.
-		If Not (gtvIFPRTCL = 8) And Not (gtvIFPRTCL = 10) Then
+		If Not (gtvIFPRTCL = conIFPSKSF) And Not (gtvIFPRTCL = conIFPSKMP) Then
 			ruttabform.ShowDialog(Me)
 			ruttabform.Dispose()
 		Else
@@ -141,12 +141,12 @@ fbaud_ok:
 		' Device type -1 skips the check of indices 8 to 10; indices 6 and 7 are refused for every
 		' device type.
 		If gDEVTYPE = -1 Then GoTo chkopt
-		If Comboprotocol.SelectedIndex = 8 Then GoTo classnotinst
-		If Comboprotocol.SelectedIndex = 9 Then GoTo classnotinst
-		If Comboprotocol.SelectedIndex = 10 Then GoTo classnotinst
+		If Comboprotocol.SelectedIndex = conIFPSKSF Then GoTo classnotinst
+		If Comboprotocol.SelectedIndex = conIFPSKRW Then GoTo classnotinst
+		If Comboprotocol.SelectedIndex = conIFPSKMP Then GoTo classnotinst
 chkopt:
-		If Comboprotocol.SelectedIndex = 6 Then GoTo classnotinst
-		If Comboprotocol.SelectedIndex = 7 Then GoTo classnotinst
+		If Comboprotocol.SelectedIndex = conIFPIEC870 Then GoTo classnotinst
+		If Comboprotocol.SelectedIndex = conIFPDNP3 Then GoTo classnotinst
 		GoTo ok_pr2
 classnotinst:
 		x = "Protocol option is not installed"
@@ -160,8 +160,8 @@ ok_pr2:
 		   (gDEVTYPE = conZRMS) Or _
 		   (gDEVTYPE = conZRMT) Or _
 		   (gDEVTYPE = -1) Then
-			If Comboprotocol.SelectedIndex = 1 Then GoTo cbts0
-			If Comboprotocol.SelectedIndex = 4 Then GoTo cbts0
+			If Comboprotocol.SelectedIndex = conIFPHAYES Then GoTo cbts0
+			If Comboprotocol.SelectedIndex = conIFPIOMSTR Then GoTo cbts0
 			GoTo cbts1
 cbts0:
 			Beep()
@@ -174,13 +174,13 @@ cbts1:
 		' A protocol change overwrites any Message packeting choice: off for 0, 8, 9 and 10, on
 		' for all others. The box is only editable under protocol 0.
 		Select Case gtvIFPRTCL
-			Case 0, 8, 9, 10
+			Case conIFPNONE, conIFPSKSF, conIFPSKRW, conIFPSKMP
 				gtvECEN = 0
 			Case Else
 				gtvECEN = 1
 		End Select
 		' Protocol 11 switches power save off by clearing gtvPSVONTIM.
-		If gtvIFPRTCL = 11 Then
+		If gtvIFPRTCL = conBCASTRPT Then
 			If Not (gtvPSVONTIM = 0) Then
 				x = "Power save cannot be used with this interface setting and has been "
 				x = x & "disabled in the main configuration menu."
@@ -237,9 +237,9 @@ snid_bad:
 	''' </summary>
 	Private Sub Comboescchar_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Comboescchar.SelectedIndexChanged
 		Select Case gtvIFPRTCL
-			Case 8
+			Case conIFPSKSF
 				gtvNBITSYNC = Comboescchar.SelectedIndex
-			Case 10
+			Case conIFPSKMP
 				gtvSRCHNO = Comboescchar.SelectedIndex
 			Case Else
 				gtvSRESC = Comboescchar.SelectedIndex
@@ -252,7 +252,7 @@ snid_bad:
 		gtvSRPSMIN = Combominpsave.SelectedIndex
 		' Under protocol 11 this value is the radio address, and the repeater box is only enabled
 		' when it is not 0. initform itself sets this list, and then is not run again inside itself.
-		If gtvIFPRTCL = 11 And initcomplete = 1 Then initform()
+		If gtvIFPRTCL = conBCASTRPT And initcomplete = 1 Then initform()
 	End Sub
 	Private Sub Combomaxpsave_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Combomaxpsave.SelectedIndexChanged
 		gtvSRPSMAX = Combomaxpsave.SelectedIndex
@@ -270,7 +270,7 @@ snid_bad:
 	''' </summary>
 	Private Sub Checkruttab_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Checkruttab.CheckStateChanged
 		If initcomplete = 0 Then Exit Sub
-		If Not (gtvIFPRTCL = 11) Then
+		If Not (gtvIFPRTCL = conBCASTRPT) Then
 			gtvRTABEN = Checkruttab.CheckState
 			Call initform()
 		Else
@@ -517,7 +517,7 @@ snid_bad:
 				Checkrts.Enabled = True
 			End If
 		End If
-		If (gtvIFPRTCL = 0) Then
+		If (gtvIFPRTCL = conIFPNONE) Then
 			CheckATPMS.Visible = True
 			CheckATPMS.CheckState = CType(gtvATPMSEN, System.Windows.Forms.CheckState)
 		Else
@@ -532,7 +532,7 @@ snid_bad:
 		End If
 		Comboaddr.SelectedIndex = gtvSYSADDR - 1
 		Select Case gtvIFPRTCL
-			Case 9, 11
+			Case conIFPSKRW, conBCASTRPT
 				Comboaddr.Visible = False
 				Labeladdr.Visible = False
 			Case Else
@@ -548,7 +548,7 @@ snid_bad:
 			Labelnetid.Visible = True
 		End If
 		Checkecen.CheckState = CType(gtvECEN, System.Windows.Forms.CheckState)
-		If gtvIFPRTCL = 0 Then
+		If gtvIFPRTCL = conIFPNONE Then
 			Checkecen.Enabled = True
 		Else
 			Checkecen.Enabled = False
@@ -563,11 +563,11 @@ snid_bad:
 		Comboautans.SelectedIndex = gtvSRAUTANS
 		' One gtvSRAUTANS value means poll retries under protocol 4 and auto answer time under
 		' protocol 1.
-		If gtvIFPRTCL = 4 Then
+		If gtvIFPRTCL = conIFPIOMSTR Then
 			Labelautans.Text = "Max number of poll retries"
 			Labelautans.Visible = True
 			Comboautans.Visible = True
-		ElseIf gtvIFPRTCL = 1 Then
+		ElseIf gtvIFPRTCL = conIFPHAYES Then
 			Labelautans.Text = "Auto answer time (seconds)"
 			Labelautans.Visible = True
 			Comboautans.Visible = True
@@ -575,22 +575,22 @@ snid_bad:
 			Labelautans.Visible = False
 			Comboautans.Visible = False
 		End If
-		If gtvIFPRTCL = 5 Then
+		If gtvIFPRTCL = conIFPRFTRUT Then
 			Comboescchar.SelectedIndex = gtvSRESC
 			Labelescchar.Text = "Address byte offset"
 			Labelescchar.Visible = True
 			Comboescchar.Visible = True
-		ElseIf (gtvIFPRTCL = 1) Or ((gtvIFPRTCL = 0) And (Not (gtvATPMSEN = 0))) Then
+		ElseIf (gtvIFPRTCL = conIFPHAYES) Or ((gtvIFPRTCL = conIFPNONE) And (Not (gtvATPMSEN = 0))) Then
 			Comboescchar.SelectedIndex = gtvSRESC
 			Labelescchar.Text = "Escape character code (ascii)"
 			Labelescchar.Visible = True
 			Comboescchar.Visible = True
-		ElseIf gtvIFPRTCL = 8 Then
+		ElseIf gtvIFPRTCL = conIFPSKSF Then
 			Comboescchar.SelectedIndex = gtvNBITSYNC
 			Labelescchar.Text = "Forwarded sync characters"
 			Labelescchar.Visible = True
 			Comboescchar.Visible = True
-		ElseIf gtvIFPRTCL = 10 Then
+		ElseIf gtvIFPRTCL = conIFPSKMP Then
 			Comboescchar.SelectedIndex = gtvSRCHNO
 			Labelescchar.Text = "Search length"
 			Labelescchar.Visible = True
@@ -601,7 +601,7 @@ snid_bad:
 			Comboescchar.Visible = False
 		End If
 		Comboescguard.SelectedIndex = gtvSRGT
-		If (gtvIFPRTCL = 1) Or ((gtvIFPRTCL = 0) And (Not (gtvATPMSEN = 0))) Then
+		If (gtvIFPRTCL = conIFPHAYES) Or ((gtvIFPRTCL = conIFPNONE) And (Not (gtvATPMSEN = 0))) Then
 			Labelescguard.Visible = True
 			Comboescguard.Visible = True
 		Else
@@ -612,12 +612,12 @@ snid_bad:
 		Combomaxpsave.SelectedIndex = gtvSRPSMAX
 		' Under protocol 11 the power save pair holds radio address and home radio address.
 		Select Case gtvIFPRTCL
-			Case 0, 8, 9, 10
+			Case conIFPNONE, conIFPSKSF, conIFPSKRW, conIFPSKMP
 				Labelminpsave.Visible = False
 				Combominpsave.Visible = False
 				Labelmaxpsave.Visible = False
 				Combomaxpsave.Visible = False
-			Case 11
+			Case conBCASTRPT
 				Labelminpsave.Text = "Radio Address"
 				Labelminpsave.Visible = True
 				Combominpsave.Visible = True
@@ -634,7 +634,7 @@ snid_bad:
 		End Select
 		Comboinactiv.SelectedIndex = gtvSRCIAT
 		Select Case gtvIFPRTCL
-			Case 0, 8, 9, 10, 11
+			Case conIFPNONE, conIFPSKSF, conIFPSKRW, conIFPSKMP, conBCASTRPT
 				Labelinactiv.Visible = False
 				Comboinactiv.Visible = False
 			Case Else
@@ -642,11 +642,11 @@ snid_bad:
 				Comboinactiv.Visible = True
 		End Select
 		Checkautocon.CheckState = CType(gtvAUTOCON, System.Windows.Forms.CheckState)
-		If gtvIFPRTCL = 1 Then
+		If gtvIFPRTCL = conIFPHAYES Then
 			Checkautocon.Text = "AT Master auto connect"
 			Checkautocon.Visible = True
 			Checkautocon.Enabled = True
-		ElseIf gtvIFPRTCL = 11 Then
+		ElseIf gtvIFPRTCL = conBCASTRPT Then
 			Checkautocon.Text = "Repeater station"
 			Checkautocon.Visible = True
 			' The box is cleared while disabled, but gtvAUTOCON keeps its value since the handler
@@ -661,7 +661,7 @@ snid_bad:
 			Checkautocon.Visible = False
 		End If
 		Select Case gtvIFPRTCL
-			Case 2, 3, 5
+			Case conIFPMODRTU, conIFPMODASC, conIFPRFTRUT
 				Checkruttab.Visible = True
 				Checkruttab.Text = "Routing table enable"
 				Commandruted.Text = "Edit Routing Table"
@@ -673,17 +673,17 @@ snid_bad:
 					Commandruted.Enabled = False
 					Checkruttab.CheckState = System.Windows.Forms.CheckState.Unchecked
 				End If
-			Case 8
+			Case conIFPSKSF
 				Checkruttab.Visible = False
 				Commandruted.Text = "Edit Routing Table"
 				Commandruted.Visible = True
 				Commandruted.Enabled = True
-			Case 10
+			Case conIFPSKMP
 				Checkruttab.Visible = False
 				Commandruted.Text = "Edit Search Strings"
 				Commandruted.Visible = True
 				Commandruted.Enabled = True
-			Case 11
+			Case conBCASTRPT
 				Checkruttab.Visible = True
 				Checkruttab.Text = "Listen Before Transmit"
 				Checkruttab.CheckState = CType(gtvLBT, System.Windows.Forms.CheckState)

@@ -903,7 +903,7 @@ txpower:  'combobox set
             Framepsave.Enabled = True  'controls enabled 
 
             'Power save is not implemented with SCS coding protocol modem
-            If gtvIFPRTCL = 11 Then
+            If gtvIFPRTCL = conBCASTRPT Then
                 ' This changes the global itself. OK keeps the zero, and Cancel restores the value
                 ' saved on load.
                 gtvPSVONTIM = 0
@@ -970,7 +970,7 @@ txpower:  'combobox set
             ' shown in their place.
             If gtvOPMODE = 0 Then N = 1
             If gtvOPMODE = 1 Then N = 1
-            If gtvIFPRTCL = 0 Then N = 1
+            If gtvIFPRTCL = conIFPNONE Then N = 1
             If N = 0 Then
                 Combopsvoff.Visible = False
                 Combopsvres.Visible = False

@@ -307,7 +307,7 @@ Module Module2
 
         If gDEVTYPE = -1 Then
             Select Case gtvIFPRTCL
-                Case 8, 9, 10
+                Case conIFPSKSF, conIFPSKRW, conIFPSKMP
                     For N = 0 To 31
                         ADDR = &HA0 + N
                         ROW = (Int(ADDR / 16)) And &HF

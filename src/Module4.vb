@@ -381,26 +381,26 @@ X1:
 		' Protocols 6, 7 and anything above 11 are rejected for every device. Protocols 8 to 10
 		' pass only when gDEVTYPE is -1.
 		Select Case gtvIFPRTCL
-			Case 7, 6, Is > 11
+			Case conIFPDNP3, conIFPIEC870, Is > conBCASTRPT
 				x = "Corrupt protocol selection corrected"
 				discard = MsgBox(x, MsgBoxStyle.Exclamation)
-				gtvIFPRTCL = 0
+				gtvIFPRTCL = conIFPNONE
 		End Select
 		
 		If gDEVTYPE <> -1 Then
 			Select Case gtvIFPRTCL
-				Case 8, 9, 10
+				Case conIFPSKSF, conIFPSKRW, conIFPSKMP
 					x = "Corrupt protocol selection corrected"
 					discard = MsgBox(x, MsgBoxStyle.Exclamation)
-					gtvIFPRTCL = 0
+					gtvIFPRTCL = conIFPNONE
 			End Select
 		End If
 		
 		If gDEVTYPE = conZRT450 Or gDEVTYPE = conZRT485 Or gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
-			If gtvIFPRTCL = 1 Or gtvIFPRTCL = 4 Then
+			If gtvIFPRTCL = conIFPHAYES Or gtvIFPRTCL = conIFPIOMSTR Then
 				x = "Corrupt protocol selection corrected"
 				discard = MsgBox(x, MsgBoxStyle.Exclamation)
-				gtvIFPRTCL = 0
+				gtvIFPRTCL = conIFPNONE
 			End If
 		End If
 		

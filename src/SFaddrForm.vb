@@ -27,7 +27,7 @@ Friend Class SFaddrForm
 
     Private Sub initform()
         initcomplete = 0
-        If gtvIFPRTCL = 10 Then
+        If gtvIFPRTCL = conIFPSKMP Then
             x = "Enter preamble bytes for RX and TX above. Values are given in decimal"
             x = x + " with the hexadecimal equivalent in brackets."
             LabelInfo.Text = x
@@ -38,7 +38,7 @@ Friend Class SFaddrForm
             LabelInfo.Text = x
         End If
         For N = 0 To 31
-            If gtvIFPRTCL = 10 Then
+            If gtvIFPRTCL = conIFPSKMP Then
                 x = Str(N And 7)
                 If N > 7 Then
                     x = "TX" + x
@@ -64,12 +64,12 @@ Friend Class SFaddrForm
             ' "empty", so value 0 shows at index 1 and 255 wraps to 256, then to index 0
             ' ("empty").
             M = gtvSKSFTAB(N)
-            If gtvIFPRTCL = 8 Then M += 1
+            If gtvIFPRTCL = conIFPSKSF Then M += 1
             If M > 255 Then M = 0
             MySFCombos(N).SelectedIndex = M
         Next N
 
-        If gtvIFPRTCL = 10 Then
+        If gtvIFPRTCL = conIFPSKMP Then
             ComboNRXB.Visible = True
             ComboNTXB.Visible = True
             ' The lists hold only 0 to 8, so both counts must be in that range.
@@ -122,7 +122,7 @@ Friend Class SFaddrForm
 
         For N = 0 To 31
             MySFCombos(N).Items.Clear()
-            If gtvIFPRTCL <> 10 Then
+            If gtvIFPRTCL <> conIFPSKMP Then
                 MySFCombos(N).Items.Add("empty")
                 ' Both layouts give 256 items, so indexes 0 to 255 are valid either way.
                 For M = 0 To 254
@@ -188,7 +188,7 @@ Friend Class SFaddrForm
         ' This reverses the mapping at load. Under protocol 8, index 0 ("empty") becomes -1 and is
         ' stored as 255, the same value Clear writes.
         M = MySFCombos(comboIndex).SelectedIndex
-        If gtvIFPRTCL = 8 Then M -= 1
+        If gtvIFPRTCL = conIFPSKSF Then M -= 1
         If M < 0 Then M = 255
         gtvSKSFTAB(comboIndex) = M
     End Sub

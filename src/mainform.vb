@@ -582,7 +582,7 @@ tidy:
 		' This mode, protocol and RTABEN test matches the one in readradbut. Keep the two in step
 		' so that a table written here is also read back.
 		If gtvOPMODE = 2 OrElse gtvOPMODE = 3 OrElse gtvOPMODE = 4 Then
-			If gtvIFPRTCL = 2 OrElse gtvIFPRTCL = 3 OrElse gtvIFPRTCL = 5 Then
+			If gtvIFPRTCL = conIFPMODRTU OrElse gtvIFPRTCL = conIFPMODASC OrElse gtvIFPRTCL = conIFPRFTRUT Then
 				If gtvRTABEN = 0 Then GoTo checkroutingtable
 				wrrtab()
 				
@@ -635,7 +635,7 @@ tidy:
 
         'receive routing table records 0 - 31
         If gtvOPMODE = 2 OrElse gtvOPMODE = 3 OrElse gtvOPMODE = 4 Then
-            If gtvIFPRTCL = 2 OrElse gtvIFPRTCL = 3 OrElse gtvIFPRTCL = 5 Then
+            If gtvIFPRTCL = conIFPMODRTU OrElse gtvIFPRTCL = conIFPMODASC OrElse gtvIFPRTCL = conIFPRFTRUT Then
                 If gtvRTABEN = 0 Then GoTo endgetroutingtable
 
                 CommsFunc = 4
@@ -998,29 +998,29 @@ showpowerrange :
 		'if IF Protocol programmed
 		x = "??"
 		Select Case gtvIFPRTCL
-			Case 0
+			Case conIFPNONE
 				x = "None (transparent)"
-			Case 1
+			Case conIFPHAYES
 				x = "Hayes AT"
-			Case 2
+			Case conIFPMODRTU
 				x = "Modbus RTU"
-			Case 3
+			Case conIFPMODASC
 				x = "Modbus ASCII"
-			Case 4
+			Case conIFPIOMSTR
 				x = "SelvoVo I/O Master"
-			Case 5
+			Case conIFPRFTRUT
 				x = "SelvoVo Routing"
-			Case 6
+			Case conIFPIEC870
 				x = "IEC870"
-			Case 7
+			Case conIFPDNP3
 				x = "DNP3"
-			Case 8
+			Case conIFPSKSF
 				x = "SK Store and Forward"
-			Case 9
+			Case conIFPSKRW
 				x = "SK Radio Wake Up"
-			Case 10
+			Case conIFPSKMP
 				x = "SK Multi Protocol"
-			Case 11
+			Case conBCASTRPT
 				x = "Broadcast Repeater"
 		End Select
 EndIfProt: 
@@ -1080,7 +1080,7 @@ EndNetID:
 		If gtvOPMODE = 0 Or gtvOPMODE = 1 Then GoTo EndSysAddr
 		
 		' Protocol 11 shows SRPSMIN in place of the system address.
-		If gtvIFPRTCL = 11 Then
+		If gtvIFPRTCL = conBCASTRPT Then
 			x = Format(gtvSRPSMIN, "##0")
 		Else
 			x = Format(gtvSYSADDR, "##0")

@@ -220,8 +220,8 @@ Module wa4wrrom
         If gDEVTYPE = -1 Then
             ' Only protocol codes 8, 9 and 10 load the 32-byte table at bytes 160 to 191 of the
             ' first ROM.
-            Select Case gtvIFPRTCL - 8
-                Case 0, 1, 2        'NXDN8, NXDN9, NXDN48
+            Select Case gtvIFPRTCL
+                Case conIFPSKSF, conIFPSKRW, conIFPSKMP        'NXDN8, NXDN9, NXDN48
                     For N = 0 To 31
                         ADDR = 160 + N
                         ROW = Int(ADDR / 16) And 15
