@@ -88,8 +88,8 @@ Friend Class Intmdmform
 		If initcomplete = 0 Then Exit Sub
 		' Indices 0 to 3 are 150 to 1200 baud; higher rates are refused when gtvOPMODE is 1 or 4.
 		If Combofbaud.SelectedIndex <= 3 Then GoTo fbaud_ok
-		If gtvOPMODE = 1 Then GoTo badfbaud
-		If gtvOPMODE = 4 Then GoTo badfbaud
+		If gtvOPMODE = conXAUDTOX Then GoTo badfbaud
+		If gtvOPMODE = conSWINTXTOX Then GoTo badfbaud
 		GoTo fbaud_ok
 badfbaud:
 		x = "Baud rate may not exceed 1200 for operation with "

@@ -968,8 +968,8 @@ txpower:  'combobox set
             N = 0   'default to not fixed
             ' N = 1 shows the off and resume combos. Otherwise they are hidden and Labelpsav is
             ' shown in their place.
-            If gtvOPMODE = 0 Then N = 1
-            If gtvOPMODE = 1 Then N = 1
+            If gtvOPMODE = conXAUDPTT Then N = 1
+            If gtvOPMODE = conXAUDTOX Then N = 1
             If gtvIFPRTCL = conIFPNONE Then N = 1
             If N = 0 Then
                 Combopsvoff.Visible = False
@@ -1142,22 +1142,22 @@ txpower:  'combobox set
 
         ' This table must stay the inverse of UPDATEOPMODE. Mode 0 maps to (1,0), 1 to (1,1), 2 to
         ' (0, the current C2), 3 to (2,0) and 4 to (2,1).
-        If gtvOPMODE = 0 Then  'operatingmode = int/manual
+        If gtvOPMODE = conXAUDPTT Then
             C1 = 1
             C2 = 0
         End If
-        If gtvOPMODE = 1 Then  'operatingmode = int/aatb
+        If gtvOPMODE = conXAUDTOX Then
             C1 = 1
             C2 = 1
         End If
-        If gtvOPMODE = 2 Then  'ext/manual
+        If gtvOPMODE = conINTMDM Then
             C1 = 0
         End If
-        If gtvOPMODE = 3 Then  'ext/ptt
+        If gtvOPMODE = conSWINTXPTT Then
             C1 = 2
             C2 = 0
         End If
-        If gtvOPMODE = 4 Then  'ext/tox
+        If gtvOPMODE = conSWINTXTOX Then
             C1 = 2
             C2 = 1
         End If
@@ -1173,9 +1173,9 @@ txpower:  'combobox set
                 'set control visibility and initial values
                 Comboopmode.SelectedIndex = C1
                 Comboptttox.SelectedIndex = C2
-                If gtvOPMODE = 2 Then  'external modem
+                If gtvOPMODE = conINTMDM Then
                     Comboptttox.Visible = False
-                Else  'internal modem
+                Else
                     Comboptttox.Visible = True
                 End If
                 Comboopmode.Enabled = True
@@ -1288,11 +1288,11 @@ txpower:  'combobox set
         C2 = Comboptttox.SelectedIndex
 
         ' If either index is -1, no line matches and gtvOPMODE keeps its previous value.
-        If C1 = 0 Then gtvOPMODE = 2    'ext-manual
-        If C1 = 1 And C2 = 0 Then gtvOPMODE = 0     'switchable int/manual
-        If C1 = 1 And C2 = 1 Then gtvOPMODE = 1     'switchable int/aatb
-        If C1 = 2 And C2 = 0 Then gtvOPMODE = 3     'switchable ext/ptt
-        If C1 = 2 And C2 = 1 Then gtvOPMODE = 4     'switchable ext/tox
+        If C1 = 0 Then gtvOPMODE = conINTMDM
+        If C1 = 1 And C2 = 0 Then gtvOPMODE = conXAUDPTT
+        If C1 = 1 And C2 = 1 Then gtvOPMODE = conXAUDTOX
+        If C1 = 2 And C2 = 0 Then gtvOPMODE = conSWINTXPTT
+        If C1 = 2 And C2 = 1 Then gtvOPMODE = conSWINTXTOX
 
         'check if AATB mode and tox selected.
         'set baud rate to 1200 if required since that is the

@@ -123,14 +123,14 @@ Module Module2
 		
 		' Extract operating parameters
 		
-		gtvOPMODE = 0
-		If (ROMDAT(0, 7, 1) And &H83) = 0 Then gtvOPMODE = 2
-		If (ROMDAT(0, 7, 1) And &H83) = 3 Then gtvOPMODE = 1
-		If (ROMDAT(0, 7, 1) And &H83) = &H82 Then gtvOPMODE = 3
-		If (ROMDAT(0, 7, 1) And &H83) = &H83 Then gtvOPMODE = 4
+		gtvOPMODE = conXAUDPTT
+		If (ROMDAT(0, 7, 1) And &H83) = 0 Then gtvOPMODE = conINTMDM
+		If (ROMDAT(0, 7, 1) And &H83) = 3 Then gtvOPMODE = conXAUDTOX
+		If (ROMDAT(0, 7, 1) And &H83) = &H82 Then gtvOPMODE = conSWINTXPTT
+		If (ROMDAT(0, 7, 1) And &H83) = &H83 Then gtvOPMODE = conSWINTXTOX
 		' This check comes last, so bit &H40 overrides any mode set from the &H83 bits. Values 1,
 		' 2, &H80 and &H81 leave the mode at 0.
-		If (ROMDAT(0, 7, 1) And &H40) Then gtvOPMODE = 5
+		If (ROMDAT(0, 7, 1) And &H40) Then gtvOPMODE = conTXTSTMODE
 		
 		' This is a big-endian 16-bit value.
 		gtvTXPOWER = ROMDAT(0, 6, 6) * &H100 + ROMDAT(0, 6, 7)

@@ -370,7 +370,7 @@ X1:
 			gtvTXOFFSET = gTXFREQMAX
 		End If
 		
-		If gtvOPMODE = 1 Or gtvOPMODE = 4 Then
+		If gtvOPMODE = conXAUDTOX Or gtvOPMODE = conSWINTXTOX Then
 			If gtvFFBAUD > 3 Then
 				x = "Out of range radio baud setting for TOX corrected"
 				discard = MsgBox(x, MsgBoxStyle.Exclamation)
@@ -410,7 +410,7 @@ X1:
 			gtvSYSADDR = 1
 		End If
 		
-		If gtvOPMODE = 1 Or gtvOPMODE = 4 Then
+		If gtvOPMODE = conXAUDTOX Or gtvOPMODE = conSWINTXTOX Then
 			If gtvFFBAUD > 3 Then
 				x = "Out of range radio baud setting for TOX corrected"
 				discard = MsgBox(x, MsgBoxStyle.Exclamation)

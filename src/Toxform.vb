@@ -14,7 +14,7 @@ Friend Class Toxform
 		' opened.
 		Call savegtvs()
 		slayer = slayer + 1
-		If gtvOPMODE = 1 Or gtvOPMODE = 4 Then
+		If gtvOPMODE = conXAUDTOX Or gtvOPMODE = conSWINTXTOX Then
 			' The baud list holds four entries, indexes 0 to 3, so a larger value would make the
 			' SelectedIndex assignment in initform throw.
 			If gtvFFBAUD > 3 Then
@@ -114,7 +114,7 @@ Friend Class Toxform
 		'Sets values to those held in session variables
 		
 		initcomplete = 0
-		If gtvOPMODE = 4 Or gtvOPMODE = 1 Then
+		If gtvOPMODE = conSWINTXTOX Or gtvOPMODE = conXAUDTOX Then
 			Combofbaud.Enabled = True
 			Labelfbaud.Enabled = True
 			Combofbaud.SelectedIndex = gtvFFBAUD
@@ -124,7 +124,7 @@ Friend Class Toxform
 		End If
 		' gtvTONESET must be 0 to 2 and gtvLOD 0 to 255, or these assignments throw.
 		Combotoneset.SelectedIndex = gtvTONESET
-		If gtvOPMODE = 4 Or gtvOPMODE = 1 Then
+		If gtvOPMODE = conSWINTXTOX Or gtvOPMODE = conXAUDTOX Then
 			Combotoneset.Enabled = True
 			Labeltoneset.Enabled = True
 		Else
@@ -141,7 +141,7 @@ Friend Class Toxform
 			Exit Sub
 		End If
 		' PTT choices are editable only in mode 0.
-		If gtvOPMODE = 0 Then
+		If gtvOPMODE = conXAUDPTT Then
 			If gtvRTSEN = 0 Then
 				Optionrts.Checked = False
 				Optiontxd.Checked = True

@@ -441,19 +441,19 @@ tidy:
         ' Modes 0 and 1 open Toxform and modes 2 to 5 open Intmdmform. Any other value opens
         ' nothing.
         Select Case gtvOPMODE
-            Case 0, 1
+            Case conXAUDPTT, conXAUDTOX
                 Toxform.ShowDialog(Me)
                 Toxform.Dispose()
-            Case 2
+            Case conINTMDM
                 Intmdmform.ShowDialog(Me)
                 Intmdmform.Dispose()
-            Case 3
+            Case conSWINTXPTT
                 Intmdmform.ShowDialog(Me)
                 Intmdmform.Dispose()
-            Case 4
+            Case conSWINTXTOX
                 Intmdmform.ShowDialog(Me)
                 Intmdmform.Dispose()
-            Case 5
+            Case conTXTSTMODE
                 Intmdmform.ShowDialog(Me)
                 Intmdmform.Dispose()
         End Select
@@ -581,7 +581,7 @@ tidy:
 		
 		' This mode, protocol and RTABEN test matches the one in readradbut. Keep the two in step
 		' so that a table written here is also read back.
-		If gtvOPMODE = 2 OrElse gtvOPMODE = 3 OrElse gtvOPMODE = 4 Then
+		If gtvOPMODE = conINTMDM OrElse gtvOPMODE = conSWINTXPTT OrElse gtvOPMODE = conSWINTXTOX Then
 			If gtvIFPRTCL = conIFPMODRTU OrElse gtvIFPRTCL = conIFPMODASC OrElse gtvIFPRTCL = conIFPRFTRUT Then
 				If gtvRTABEN = 0 Then GoTo checkroutingtable
 				wrrtab()
@@ -634,7 +634,7 @@ tidy:
         If suberr <> 0 Then GoTo CloseAndExit
 
         'receive routing table records 0 - 31
-        If gtvOPMODE = 2 OrElse gtvOPMODE = 3 OrElse gtvOPMODE = 4 Then
+        If gtvOPMODE = conINTMDM OrElse gtvOPMODE = conSWINTXPTT OrElse gtvOPMODE = conSWINTXTOX Then
             If gtvIFPRTCL = conIFPMODRTU OrElse gtvIFPRTCL = conIFPMODASC OrElse gtvIFPRTCL = conIFPRFTRUT Then
                 If gtvRTABEN = 0 Then GoTo endgetroutingtable
 
@@ -972,17 +972,17 @@ showpowerrange :
 		'show operating mode
 		x = "??"
 		Select Case gtvOPMODE
-			Case 2
+			Case conINTMDM
 				x = "Internal modem"
-			Case 0
+			Case conXAUDPTT
 				x = "External modem PTT"
-			Case 1
+			Case conXAUDTOX
 				x = "External Modem TOX"
-			Case 3
+			Case conSWINTXPTT
 				x = "Switchable int/ext PTT"
-			Case 4
+			Case conSWINTXTOX
 				x = "Switchable int/ext TOX"
-			Case 5
+			Case conTXTSTMODE
 				x = "TX test mode"
 		End Select
 		Labelopmode.Text = x
@@ -992,7 +992,7 @@ showpowerrange :
 		x = "N/A"
 		' External modem modes 0 and 1 show N/A for protocol. The network ID and address below
 		' also use N/A for these modes.
-		If gtvOPMODE = 0 Or gtvOPMODE = 1 Then GoTo EndIfProt
+		If gtvOPMODE = conXAUDPTT Or gtvOPMODE = conXAUDTOX Then GoTo EndIfProt
 		
 		'----------------------------------------------------------------
 		'if IF Protocol programmed
@@ -1031,7 +1031,7 @@ EndIfProt:
 		x = "N/A"
 		' Only mode 0 hides the baud rate, so mode 1 still shows it. Codes 0 to 6 double from 150,
 		' so code 4 is 2400.
-		If gtvOPMODE = 0 Then GoTo EndBaud
+		If gtvOPMODE = conXAUDPTT Then GoTo EndBaud
 		
 		x = "??"
 		Select Case gtvFFBAUD
@@ -1062,7 +1062,7 @@ EndBaud:
 			GoTo EndNetID
 		End If
 		
-		If gtvOPMODE = 0 Or gtvOPMODE = 1 Then GoTo EndNetID
+		If gtvOPMODE = conXAUDPTT Or gtvOPMODE = conXAUDTOX Then GoTo EndNetID
 		
 		x = Format(gtvSYSID, "####0")
 		
@@ -1077,7 +1077,7 @@ EndNetID:
 			GoTo EndSysAddr
 		End If
 		
-		If gtvOPMODE = 0 Or gtvOPMODE = 1 Then GoTo EndSysAddr
+		If gtvOPMODE = conXAUDPTT Or gtvOPMODE = conXAUDTOX Then GoTo EndSysAddr
 		
 		' Protocol 11 shows SRPSMIN in place of the system address.
 		If gtvIFPRTCL = conBCASTRPT Then

@@ -87,17 +87,17 @@ Module wa4wrrom
         ROMDAT(0, 7, 1) = 0
         If gDEVTYPE <> -1 And gDEVTYPE <> conZRT450 And gDEVTYPE <> conZRT485 And gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then 'not CDMR
             Select Case gtvOPMODE
-                Case 2      'front channel only
+                Case conINTMDM
                     ROMDAT(0, 7, 1) = 0
-                Case 0      'scan
+                Case conXAUDPTT
                     ROMDAT(0, 7, 1) = 2
-                Case 1      'priority scan
+                Case conXAUDTOX
                     ROMDAT(0, 7, 1) = 3
-                Case 3      'cross banding
+                Case conSWINTXPTT
                     ROMDAT(0, 7, 1) = 130
-                Case 4      'external cross banding
+                Case conSWINTXTOX
                     ROMDAT(0, 7, 1) = 131
-                Case 5      'external parallel control
+                Case conTXTSTMODE
                     ROMDAT(0, 7, 1) = 64
             End Select
         End If
