@@ -341,9 +341,9 @@ resetfailed:
             ' Record 0 starts at 0x1C, so its first write covers 0x1C-0x3F, which is 36 bytes.
             phx1 = LRECA * &H40
             If LRECA = 0 Then phx1 = &H1C
-            ' Outside profile 2, records 0 and 1 collapse into one write of 0x60-0x7F. LRECA is
-            ' forced to 1 so the loop resumes at record 2, and 0x00-0x5F is never sent.
-            If (Module1.gPROFILE <> 2) And (LRECA <= 1) Then
+            ' Outside the factory profile, records 0 and 1 collapse into one write of 0x60-0x7F.
+            ' LRECA is forced to 1 so the loop resumes at record 2, and 0x00-0x5F is never sent.
+            If (Module1.gPROFILE <> conPROFFACT) And (LRECA <= 1) Then
                 phx1 = &H60
                 LRECA = 1
             End If
@@ -384,12 +384,12 @@ resetfailed:
         Next LRECA
 
         If RTABDIVERT = 1 Then GoTo TESTRADIORT
-        If Module1.gPROFILE <> 2 Then GoTo TESTRADIOCRC
+        If Module1.gPROFILE <> conPROFFACT Then GoTo TESTRADIOCRC
 
         'And now for the checksum if loading the CFG part of data
         STTCRC = &H1C
         ENDCRC = &H5F
-        ' Only profile 2 sends the 0x1C-0x5F check value.
+        ' Only the factory profile sends the 0x1C-0x5F check value.
         Call mcrcgen(STTCRC, ENDCRC)
         vcomd = ")MUNF" & CRC
         vcphx = cmndreply(vcomd)

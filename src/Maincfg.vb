@@ -836,8 +836,8 @@ txpower:  'combobox set
         If gtvRFPAEN <> 0 Then XX = 3
         Comboprange.SelectedIndex = XX
 
-        ' The power range can be changed only when gPROFILE is 2.
-        If gPROFILE <> 2 Then Comboprange.Enabled = False
+        ' The power range can be changed only under the factory profile.
+        If gPROFILE <> conPROFFACT Then Comboprange.Enabled = False
 
         'init power saving controls
         For N = 1 To 255

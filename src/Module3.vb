@@ -359,15 +359,15 @@ mycfgread_Err:
 
         If x = "JANESMITH" Then
 
-            gPROFILE = 2
+            gPROFILE = conPROFFACT
 
         ElseIf x = "SUPERVISOR" Then
 
-            gPROFILE = 1
+            gPROFILE = conPROFENG
 
         Else
 
-            gPROFILE = 0
+            gPROFILE = conPROFSTD
 
         End If
 

@@ -534,7 +534,7 @@ Process:
             ' hidden and only Next is offered.
             If tunemode = "1" Then
                 'If mode = centre tune then
-                If gPROFILE <> 0 Then Commandstore.Enabled = True
+                If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
                 If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT Then commandnext.Enabled = True
             Else
                 'Mode not valid
@@ -747,7 +747,7 @@ Process:
             initadjconts()
             'Set up labels according to mode setting
             showtestval()
-            If gPROFILE <> 0 Then Commandstore.Enabled = True
+            If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
             If gDEVTYPE <> conZRMS Then commandnext.Enabled = True
             Commandquick.Enabled = False
             md = "Modulation balance"
@@ -891,7 +891,7 @@ Process:
             initadjconts()
             'Set up labels according to mode setting
             showtestval()
-            If gPROFILE <> 0 Then Commandstore.Enabled = True
+            If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
             commandnext.Enabled = True
             Commandquick.Enabled = True
             ' calpoint is in thousandths of a watt here, so 5000 is shown as 5 W.
@@ -1053,7 +1053,7 @@ SkipNext:
         initadjconts()
         'Set up labels according to mode setting
         showtestval()
-        If gPROFILE <> 0 Then Commandstore.Enabled = True
+        If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
         Labelwarning.Text = "Peak deviation"
         '
         Do
@@ -1150,7 +1150,7 @@ Process:
             initadjconts()
             'Set up labels according to mode setting
             showtestval()
-            If gPROFILE <> 0 Then Commandstore.Enabled = True
+            If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
             If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then commandnext.Enabled = True
             st1 = "Internal Mod/Tx Tuning"
             If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
@@ -1407,7 +1407,7 @@ Process:
             initadjconts()
             '
             HScrollBar1.Visible = False
-            If gPROFILE <> 0 Then Commandstore.Enabled = True
+            If gPROFILE <> conPROFSTD Then Commandstore.Enabled = True
             commandnext.Enabled = True
             showtestval()
             ' calpoint is dB relative to 1 uV. dBm is calpoint - 107 and uV is 10^(calpoint/20),

@@ -1108,9 +1108,9 @@ EndSysAddr:
 		' set form caption and disabled status
 		Labeldevtype.Text = DeviceList(gDEVTYPE).DeviceTitle
 		
-		' Alignment and serial number can be edited only under profile 2. The notepad is always
-		' editable.
-		If gPROFILE <> 2 Then
+		' Alignment and serial number can be edited only under the factory profile. The notepad is
+		' always editable.
+		If gPROFILE <> conPROFFACT Then
 			Textalign.Enabled = 0
 			Textserno.Enabled = 0
 		Else

@@ -38,9 +38,9 @@ Public Class userForm
     Private Sub initform()
 
 
-        If (gPROFILE = 2) Then
+        If (gPROFILE = conPROFFACT) Then
             Labelprofile.Text = "Factory"
-        ElseIf (gPROFILE = 1) Then
+        ElseIf (gPROFILE = conPROFENG) Then
             Labelprofile.Text = "Engineering"
         Else
             Labelprofile.Text = "Standard"
