@@ -12,7 +12,7 @@ Friend Class Calform
     Const conmaxpow As Short = 2
     ''' <summary>
     ''' These values are the test numbers sent to the radio in the ")T" header. The option handlers
-    ''' set testsel to the same numbers, so the two must change together.
+    ''' set testsel to them.
     ''' </summary>
     Const contxfreq As Short = 3
     Const conrxfreq As Short = 6
@@ -66,7 +66,7 @@ Friend Class Calform
         Me.KeyPreview = True
         'initialise control settings etc.
         Optionmaxpow.Checked = True
-        testsel = 2
+        testsel = conmaxpow
         ' chanset uses gRSSICHAN - 1 as the index into the 80 channel entries, so it must lie in
         ' 1..80.
         If gRSSICHAN < 1 Then gRSSICHAN = 1
@@ -236,67 +236,67 @@ Friend Class Calform
         ' Runs for both the unchecked and the checked button, and only the newly checked one acts.
         ' Checked is late-bound under Option Strict Off.
         If eventSender.Checked Then
-            testsel = 2
+            testsel = conmaxpow
             chanset()
         End If
     End Sub
     Private Sub Optiontxfreq_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optiontxfreq.CheckedChanged
         If eventSender.Checked Then
-            testsel = 3
+            testsel = contxfreq
             chanset()
         End If
     End Sub
     Private Sub Optionrxfreq_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionrxfreq.CheckedChanged
         If eventSender.Checked Then
-            testsel = 6
+            testsel = conrxfreq
             chanset()
         End If
     End Sub
     Private Sub Optiontxpow_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optiontxpow.CheckedChanged
         If eventSender.Checked Then
-            testsel = 8
+            testsel = contxpow
             chanset()
         End If
     End Sub
     Private Sub Optionpeakdev_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionpeakdev.CheckedChanged
         If eventSender.Checked Then
-            testsel = 1
+            testsel = conpeakdev
             chanset()
         End If
     End Sub
     Private Sub Optionintmod_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionintmod.CheckedChanged
         If eventSender.Checked Then
-            testsel = 11
+            testsel = conintmod
             chanset()
         End If
     End Sub
     Private Sub Optionlip_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionlip.CheckedChanged
         If eventSender.Checked Then
-            testsel = 4
+            testsel = conlip
             chanset()
         End If
     End Sub
     Private Sub Optionlop_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionlop.CheckedChanged
         If eventSender.Checked Then
-            testsel = 7
+            testsel = conlop
             chanset()
         End If
     End Sub
     Private Sub Optionrssi_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optionrssi.CheckedChanged
         If eventSender.Checked Then
-            testsel = 9
+            testsel = conrssi
             chanset()
         End If
     End Sub
     Private Sub Optiontestrssi_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optiontestrssi.CheckedChanged
         If eventSender.Checked Then
-            testsel = 10
+            testsel = contestrssi
             chanset()
         End If
     End Sub
     Private Sub Optiontemppsu_CheckedChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Optiontemppsu.CheckedChanged
         If eventSender.Checked Then
-            testsel = 12
+            testsel = contemppsu
             chanset()
         End If
     End Sub
@@ -545,7 +545,7 @@ Process:
             If gDEVTYPE <> conZRMS And gDEVTYPE <> conZRMT And gDEVTYPE <> -1 Then
                 'not T901/902
                 'Get selected test number
-                If testno = 3 Then
+                If testno = contxfreq Then
                     'Label for TX
                     Select Case tunemode
                     Case "0"
