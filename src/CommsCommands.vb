@@ -937,8 +937,8 @@ LPCNTEOF:
     End Sub
     ''' <summary>
     ''' Shifts the 8 bits of z, most significant first, into the 40-bit register RMDR0..RMDR4, with
-    ''' RMDR0 at the top. Before each shift, if RMDR0 bit 7 is set, the XOR values equal to
-    ''' conBPOLY0..conBPOLY4 are applied. ENCRX is the resulting RMDR0.
+    ''' RMDR0 at the top. Before each shift, if RMDR0 bit 7 is set, conBPOLY0..conBPOLY4 are
+    ''' XORed into it. ENCRX is the resulting RMDR0.
     ''' </summary>
     Private Sub ENCRGEN(ByVal z As Integer)
         Dim N, Q As Integer
@@ -946,11 +946,11 @@ LPCNTEOF:
         N = z
         For Q = 1 To 8
             If (RMDR0 And &H80) = 0 Then GoTo ENCRBYPASS
-            RMDR0 = (RMDR0 Xor &H88)
-            RMDR1 = (RMDR1 Xor &H10)
-            RMDR2 = (RMDR2 Xor &H84)
-            RMDR3 = (RMDR3 Xor &H90)
-            RMDR4 = (RMDR4 Xor &H80)
+            RMDR0 = (RMDR0 Xor conBPOLY0)
+            RMDR1 = (RMDR1 Xor conBPOLY1)
+            RMDR2 = (RMDR2 Xor conBPOLY2)
+            RMDR3 = (RMDR3 Xor conBPOLY3)
+            RMDR4 = (RMDR4 Xor conBPOLY4)
 ENCRBYPASS:
             N = N * 2
             If N > &HFF Then RTX = 1 Else RTX = 0
@@ -1128,10 +1128,9 @@ BCRCEND:
 
         For CRCN = 1 To 8
             If (CRCS0 And &H80) = 0 Then GoTo CRCQUIT
-            ' These XOR values equal conGPOLYH, conGPOLYM and conGPOLYL.
-            CRCS0 = (CRCS0 Xor &H88)
-            CRCS1 = (CRCS1 Xor &H10)
-            y = (y Xor &H80)
+            CRCS0 = (CRCS0 Xor conGPOLYH)
+            CRCS1 = (CRCS1 Xor conGPOLYM)
+            y = (y Xor conGPOLYL)
 CRCQUIT:
             y = y * 2
 

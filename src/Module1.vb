@@ -61,14 +61,6 @@ Module Module1
 	Public gUSERNAME As String
 	Public Const conMAXICHAN As Short = 80
 	Public Const conMAXDCHAN As Short = 32
-	Public Const conGPOLYH As Integer = 136
-	Public Const conGPOLYM As Integer = 16
-	Public Const conGPOLYL As Integer = 128
-	Public Const conBPOLY0 As Integer = 136
-	Public Const conBPOLY1 As Integer = 16
-	Public Const conBPOLY2 As Integer = 132
-	Public Const conBPOLY3 As Integer = 144
-	Public Const conBPOLY4 As Integer = 128
 	Public ROM As Integer
 	Public ROW As Integer
 	Public COL As Integer
