@@ -3,7 +3,7 @@ Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Module Module1
 	
-	Public Const conVERSION_Renamed As String = "3.6"
+	Public Const conVERSION As String = "3.6"
 	Public Const conCOMPAT1 As Integer = 3 '0,1,2,3 for next update that needs device type check on open
 	Public Const conPRODCODE As Integer = 3 '0=ART, 1=XRT, 2=SRT, 3=ZRT, 3=URT, 4=Other (In data there is also conWRCAL = 0 as the code for calibration.)
 	Public Const conWRCAL As Short = 0 '(In data there is also conPRODCODE = 3 as the code for ZRT, etc.)

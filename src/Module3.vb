@@ -303,7 +303,7 @@ saveprog_Fin:
         '
 
 2000:
-        FileOpen(1, "wa4pcfg.dat", OpenMode.Input)
+        FileOpen(1, conMYCONFIG, OpenMode.Input)
 
         If EOF(1) Then GoTo CLOSENOW
 
@@ -377,7 +377,7 @@ mycfgread_Err:
     Sub mycfgwrite()
 
         ChDir(gMYDIR)
-        FileOpen(1, "wa4pcfg.dat", OpenMode.Output)
+        FileOpen(1, conMYCONFIG, OpenMode.Output)
 
         PrintLine(1, mycommsport)
         PrintLine(1, gDEVTYPE)

@@ -14,7 +14,7 @@ Friend Class aboutform
         Labelweb.Text = "www.northwind.example"
         ' A missing embedded resource throws here.
         Me.Icon = New System.Drawing.Icon(Me.GetType(), "Selrovo.ico")
-        Labelvers.Text = "Version 3.6"
+        Labelvers.Text = "Version " & conVERSION
 
     End Sub
 End Class

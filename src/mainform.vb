@@ -330,7 +330,7 @@ Friend Class MAINFORM
 
         '----------------------------------------------------------------
         ' get file name
-        OpenFileDialogfirm.InitialDirectory = gMYDIR & "\datfiles"
+        OpenFileDialogfirm.InitialDirectory = gMYDIR & "\" & conDATFILEDIR
         OpenFileDialogfirm.FileName = gFIRMFILENAME
         ' Replaces the designer's .dat filter each time the dialog opens.
         OpenFileDialogfirm.Filter = "code files(*.enc;*.hex)|*.enc;*.hex|all files|*.*" 
@@ -500,8 +500,8 @@ tidy:
         End If
 
         'get data path
-        CommonDialog1Open.InitialDirectory = gMYDIR & "\datfiles"
-        CommonDialog1Save.InitialDirectory = gMYDIR & "\datfiles"
+        CommonDialog1Open.InitialDirectory = gMYDIR & "\" & conDATFILEDIR
+        CommonDialog1Save.InitialDirectory = gMYDIR & "\" & conDATFILEDIR
 
         'get data file name
         CommonDialog1Open.FileName = gEDFILENAME
@@ -656,7 +656,7 @@ endgetroutingtable:
         slayer = 1
         ' After a radio read the name becomes noname.dat, so a later Save does not default over
         ' the file last opened.
-        gEDFILENAME = "noname.dat"
+        gEDFILENAME = conDFLTED
 
         'repaint form
         initform()
@@ -738,8 +738,8 @@ CloseAndExit:
 
         Do
 
-            CommonDialog1Open.InitialDirectory = gMYDIR & "\datfiles"
-            CommonDialog1Save.InitialDirectory = gMYDIR & "\datfiles"
+            CommonDialog1Open.InitialDirectory = gMYDIR & "\" & conDATFILEDIR
+            CommonDialog1Save.InitialDirectory = gMYDIR & "\" & conDATFILEDIR
 
             'get data file name
             CommonDialog1Open.FileName = gEDFILENAME
@@ -1156,7 +1156,7 @@ EndSysAddr:
 		slayer = 1
 		
 		' A restart always drops the file name, so the next Save asks for a new one.
-		gEDFILENAME = "noname.dat"
+		gEDFILENAME = conDFLTED
 		
 		'load form items
 		initform()
