@@ -59,16 +59,13 @@ Partial Friend Class Chanform
 	End Sub
 
 	Private Sub listchans_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles Listchans.KeyDown
-		Dim KeyCode As Short = eventArgs.KeyCode
-		Dim Shift As Short = eventArgs.KeyData \ &H10000
 
 		If Not Commandchdel.Enabled Then
 			Beep()
 			Exit Sub
 		End If
 
-		' Key code 46 is the Delete key.
-		If KeyCode = 46 Then
+		If eventArgs.KeyCode = Keys.Delete Then
 			commandchdel_Click(Commandchdel, New System.EventArgs())
 		End If
 	End Sub

@@ -36,7 +36,7 @@ Module wa4wrrom
             RXPLLOFFSET = (N + gIFOFFSET) / REFFREQ
             If RXPLLOFFSET >= 131072 Then
                 x = "Error in calculating RX offset"
-                discard = MsgBox(x, 48)
+                discard = MsgBox(x, MsgBoxStyle.Exclamation)
                 ' On any calculation error ROMDAT is left partly filled and no checksum is
                 ' written, so callers must check suberr before sending the image.
                 suberr = 1
@@ -54,7 +54,7 @@ Module wa4wrrom
             TXPLLOFFSET = N / REFFREQ
             If TXPLLOFFSET >= 131072 Then
                 x = "Error in calculating TX offset"
-                discard = MsgBox(x, 48)
+                discard = MsgBox(x, MsgBoxStyle.Exclamation)
                 suberr = 1
                 Exit Sub
             End If
@@ -276,7 +276,7 @@ Module wa4wrrom
                     ' the 0x80 flag.
                     If N > 16383 Or N < 0 Then
                         x = "Error in calculating RX pll code"
-                        discard = MsgBox(x, 48)
+                        discard = MsgBox(x, MsgBoxStyle.Exclamation)
                         suberr = 1
                         Exit Sub
                     End If
@@ -311,7 +311,7 @@ Module wa4wrrom
                     N = N - TXPLLOFFSET
                     If N > 16383 Or N < 0 Then
                         x = "Error in calculating TX pll code"
-                        discard = MsgBox(x, 48)
+                        discard = MsgBox(x, MsgBoxStyle.Exclamation)
                         suberr = 1
                         Exit Sub
                     End If
