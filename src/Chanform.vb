@@ -182,10 +182,10 @@ Partial Friend Class Chanform
 			x = x & "click the 'add' button. Use the 'delete' "
 			x = x & "button to remove a highlighted entry."
 			If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
-                x = x & "VHF range " & VB.Int(136.0#).ToString("G3") & "MHz "
-                x = x & "to " & VB.Int(160.0#).ToString("G3") & "MHz. "
-                x = x & "UHF range " & VB.Int(380.0#).ToString("G3") & "MHz "
-                x = x & "to " & VB.Int(400.0#).ToString("G3") & "MHz. "
+                x = x & "VHF range " & VB.Int(conZRMDminfV / 1000000).ToString("G3") & "MHz "
+                x = x & "to " & VB.Int(conZRMDmaxfV / 1000000).ToString("G3") & "MHz. "
+                x = x & "UHF range " & VB.Int(conZRMDminfU / 1000000).ToString("G3") & "MHz "
+                x = x & "to " & VB.Int(conZRMDmaxfU / 1000000).ToString("G3") & "MHz. "
 			End If
 			Commandchadd.Enabled = True
 			Commandchdel.Enabled = True
@@ -277,11 +277,11 @@ checkfreq2:
 		' gTXFREQMAX bounds both receive and transmit entries.
 		If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
 			If RadioButtonVHF.Checked Then
-				gRXFREQMIN = 136000000
-				gTXFREQMAX = 160000000
+				gRXFREQMIN = conZRMDminfV
+				gTXFREQMAX = conZRMDmaxfV
 			Else
-				gRXFREQMIN = 380000000
-				gTXFREQMAX = 400000000
+				gRXFREQMIN = conZRMDminfU
+				gTXFREQMAX = conZRMDmaxfU
 			End If
 		End If
 

@@ -377,11 +377,11 @@ ALLCHAN:
             ' frequency sets the value that stays after the read.
             If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                 If (SBUF(4) And &H80) = 0 Then
-                    gIFOFFSET = 45000000
+                    gIFOFFSET = conZRMDIFOffsetV
                     ' RXPOS adds counts in steps of 1024 above the 14-bit channel value.
                     RXPLLOFFSET = RXPOS * &H400
                 Else
-                    gIFOFFSET = -45000000
+                    gIFOFFSET = conZRMDIFOffsetU
                     RXPLLOFFSET = RXPOSINV * &H400
                 End If
             End If

@@ -65,10 +65,10 @@ Module wa4wrrom
             ' Each band base is the frequency divided by REFFREQ * 1024, truncated. With REFFREQ
             ' 6250 the first gives Int(181e6 / 6.4e6) = 28. Only this branch sets these, and the
             ' channel loop reads them under the same device-type test.
-            VHFLO = Int(1.81E+08 / (REFFREQ * 1024))
-            UHFLO = Int(3.35E+08 / (REFFREQ * 1024))
-            UHFHI = Int(1.36E+08 / (REFFREQ * 1024))
-            VHFHI = Int(3.8E+08 / (REFFREQ * 1024))
+            VHFLO = Int((conZRMDminfV + conZRMDIFOffsetV) / (REFFREQ * 1024))
+            UHFLO = Int((conZRMDminfU + conZRMDIFOffsetU) / (REFFREQ * 1024))
+            UHFHI = Int(conZRMDminfV / (REFFREQ * 1024))
+            VHFHI = Int(conZRMDminfU / (REFFREQ * 1024))
             ROMDAT(0, 6, 8) = VHFLO
             ROMDAT(0, 6, 9) = UHFHI
             ROMDAT(0, 6, 10) = UHFLO
@@ -257,13 +257,13 @@ Module wa4wrrom
                         If gtvCHANDAT(CHANNUM, 2) = 0 Then  'Upper
                             ' This writes the shared gIFOFFSET, so after the loop it keeps the
                             ' sign of the last channel programmed. The flag tests below read it.
-                            gIFOFFSET = 45000000
+                            gIFOFFSET = conZRMDIFOffsetV
                             RXPLLOFFSET = VHFLO * 1024
-                            If FREQ >= 148000000 Then VHILF = True Else VHILF = False
+                            If FREQ >= conZRMDsplitfV Then VHILF = True Else VHILF = False
                         Else
-                            gIFOFFSET = -45000000
+                            gIFOFFSET = conZRMDIFOffsetU
                             RXPLLOFFSET = UHFLO * 1024
-                            If FREQ >= 390000000 Then VHILF = True Else VHILF = False
+                            If FREQ >= conZRMDsplitfU Then VHILF = True Else VHILF = False
                         End If
                     End If
                     ' For ZRMT and type -1 the base is the band value times 1024. For the
@@ -293,14 +293,14 @@ Module wa4wrrom
                     If gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then
                         If gtvCHANDAT(CHANNUM, 2) = 0 Then  'Upper
                             TXPLLOFFSET = UHFHI * 1024
-                            If FREQ >= 148000000 Then
+                            If FREQ >= conZRMDsplitfV Then
                                 UHILF = True
                             Else
                                 UHILF = False
                             End If
                         Else
                             TXPLLOFFSET = VHFHI * 1024
-                            If FREQ >= 390000000 Then
+                            If FREQ >= conZRMDsplitfU Then
                                 UHILF = True
                             Else
                                 UHILF = False
