@@ -32,7 +32,7 @@ Partial Friend Class Chanform
 			' limit.
 			Do While gtvCHANDAT(chlistsize, 0) <> 0
 				chlistsize = chlistsize + 1
-				If chlistsize = 32 Then Exit Do
+				If chlistsize = conMAXDCHAN Then Exit Do
 			Loop
 		End If
 
@@ -122,7 +122,7 @@ Partial Friend Class Chanform
 			If XX Then Exit Sub
 		End If
 
-		If chlistsize >= 32 Then
+		If chlistsize >= conMAXDCHAN Then
 			x = "No more channels can be added, delete a channel first"
 			discard = VB.MsgBox(x, MsgBoxStyle.Exclamation)
 			Exit Sub

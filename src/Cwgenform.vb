@@ -289,7 +289,7 @@ Friend Class Cwgenform
 
 
 
-        For N = 1 To 80
+        For N = 1 To conMAXICHAN
 
             ' Str adds a leading space to positive numbers, so it is trimmed off here.
             x = Str(N)

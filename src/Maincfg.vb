@@ -531,7 +531,7 @@ EventExitSub:
                 N = N + 1
             End If
 
-        Loop Until N > 11
+        Loop Until N > conTOPBAND
 
         ' This must run before the start frequencies below are set, because they are taken from
         ' gRXFREQMIN and gTXFREQMAX.
@@ -779,18 +779,18 @@ txpower:  'combobox set
         Do
             Combofrange.Items.Add("invalid")
             N = N + 1
-        Loop Until N > 11
+        Loop Until N > conTOPBAND
         N = 0                           'initialise counter
         Do
             x = gBANDDAT(N).gsBANDTTL
             XX = gBANDDAT(N).gsVIEWORDER
             Combofrange.Items(XX) = x
             N = N + 1
-        Loop Until N > 11
+        Loop Until N > conTOPBAND
 
         'init top channel combo
         Combotopchan.Items.Clear()
-        For N = 2 To 80
+        For N = 2 To conMAXICHAN
             x = Str(N)
             ' Str puts a leading space before positive numbers, so it is stripped. Item i holds
             ' channel i + 2.
@@ -867,7 +867,7 @@ txpower:  'combobox set
         ' Index 0 is "Override off". Inserting channel N at index N keeps the list index equal to
         ' the channel number, and gtvCSOVR stores that index.
         Combocsovr.Items.Add("Override off")
-        For N = 1 To 80
+        For N = 1 To conMAXICHAN
             x = Str(N)
             If Strings.Left(x, 1) = " " Then x = Strings.Right(x, Len(x) - 1)
             Combocsovr.Items.Insert(N, x)

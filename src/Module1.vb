@@ -126,9 +126,9 @@ Module Module1
 	End Structure
 	
 	''' <summary>
-	''' Twelve bands, 0 to 11. conTOPBAND holds the top index and must track this bound.
+	''' Twelve bands, 0 to conTOPBAND.
 	''' </summary>
-	Public gBANDDAT(11) As bandtype
+	Public gBANDDAT(conTOPBAND) As bandtype
 	''' <summary>
 	''' Frequencies are in hertz. The largest, 400,000,000, fits in Integer, whose limit is about
 	''' 2.147 GHz. Each range splits at its midpoint: 136 to 160 MHz at 148, 380 to 400 MHz at 390.
@@ -388,7 +388,7 @@ Module Module1
 	
 	Public gRUTSTACK(conSTKDEPTH, 256, 8) As Integer
 	
-	Public gCHANSTACK(conSTKDEPTH, 80, 3) As Integer
+	Public gCHANSTACK(conSTKDEPTH, conMAXICHAN, 3) As Integer
 	
 	Public gSKSFSTACK(conSTKDEPTH, 32) As Integer
 	Public gtvRUTTAB(256, 8) As Integer
@@ -396,8 +396,8 @@ Module Module1
 	Public gtvSKSFTAB(32) As Integer
 	
 	''' <summary>
-	''' Rows 0 to 80, the same count as conMAXICHAN, and columns 0 to 3.
+	''' Rows 0 to conMAXICHAN and columns 0 to 3.
 	''' </summary>
-	Public gtvCHANDAT(80, 3) As Integer
+	Public gtvCHANDAT(conMAXICHAN, 3) As Integer
 	
 End Module

@@ -28,7 +28,7 @@ Friend Class Rssimonform
 
 		If gRSSICHAN < 1 Then gRSSICHAN = 1
 		Combochan.Items.Clear()
-		For N = 1 To 80
+		For N = 1 To conMAXICHAN
 			Combochan.Items.Add(Trim(Str(N)))
 		Next N
 		Combochan.SelectedIndex = gRSSICHAN - 1

@@ -312,7 +312,7 @@ Friend Class Calform
             ' index is channel - 1.
             Combochan.Items.Insert(N - 1, Str(N))
             N = N + 1
-        Loop Until N > 80
+        Loop Until N > conMAXICHAN
         'T901,902   [enable 1,2,3,4,5,6,7]
         If gDEVTYPE = -1 Then
             Optionmaxpow.Enabled = True
