@@ -59,7 +59,7 @@ Module Module3
 
         x = Mid(CHECK, 2, 2)
 
-        If Val(x) <> 3 Then
+        If Val(x) <> conCOMPAT1 Then
 
 
             Beep()
@@ -230,7 +230,7 @@ FILEREAD_Fin:
 
         INVCHK = 0
 
-        x = Hex$(3)
+        x = Hex$(conCOMPAT1)
         Do Until Len(x) >= 2
             x = "0" & x
         Loop
