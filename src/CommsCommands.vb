@@ -1066,7 +1066,7 @@ ENCRDY1:
         CRCBCNT = 0
         CRCS0 = 0 : CRCS1 = 0
 
-        CRCDAT = "0"
+        CRCDAT = 0
         CRCADDR = STTCRC
         Do
 
@@ -1084,7 +1084,7 @@ ENCRDY1:
             'so after each block of 64 bytes
             'call the next crc block
             crcgen(CRCDAT)
-            CRCDAT = "0"
+            CRCDAT = 0
 
 
 BNTBLOCKEND:
@@ -1094,8 +1094,8 @@ BNTBLOCKEND:
 BCRCEND:
         crcgen(CRCDAT) 'developing crc from last and as yet unused data from firm
         ' The two zero bytes push the last real data through the register.
-        CRCDAT = "0" : crcgen(CRCDAT) 'creating 2 byte check number out of crc
-        CRCDAT = "0" : crcgen(CRCDAT)
+        CRCDAT = 0 : crcgen(CRCDAT) 'creating 2 byte check number out of crc
+        CRCDAT = 0 : crcgen(CRCDAT)
 
         CRC = Hex(CRCS1)
         Do While Len(CRC) < 2
@@ -1167,7 +1167,7 @@ CRCEND:
         Dim CRCDAT, CRCADDR As Integer
         Dim CRCNYB As Integer
 
-        CRCDAT = "0"
+        CRCDAT = 0
         For CRCADDR = 0 To 3
             For CRCNYB = 0 To &HF
                 'ie each byte of 64 bytes at a time
@@ -1196,9 +1196,9 @@ CRCEND:
 
         Dim CRCDAT As Integer
 
-        CRCDAT = "0"
+        CRCDAT = 0
         crcgen(CRCDAT)
-        CRCDAT = "0" : crcgen(CRCDAT) 'creating 2 byte check number out of crc
+        CRCDAT = 0 : crcgen(CRCDAT) 'creating 2 byte check number out of crc
 
         CRC = Hex(CRCS1)
         Do While Len(CRC) < 2

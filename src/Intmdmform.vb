@@ -23,10 +23,7 @@ Friend Class Intmdmform
 		End If
 	End Sub
 	Private Sub Intmdmform_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim myicon As System.Drawing.Icon
-
-		myicon = New System.Drawing.Icon(Me.GetType(), "Selrovo.ico")
-		Me.Icon = myicon
+		Me.Icon = New System.Drawing.Icon(Me.GetType(), "Selrovo.ico")
 		' The snapshot is taken before any control changes so Cancel can restore it. initcontrols
 		' must precede initform, since selecting an index in an empty list throws.
 		Call savegtvs()
@@ -94,7 +91,7 @@ Friend Class Intmdmform
 badfbaud:
 		x = "Baud rate may not exceed 1200 for operation with "
 		x = x & "TOX enabled."
-		discard = MsgBox(x, CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, MsgBoxStyle))
+		discard = MsgBox(x, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
 		' Setting the index re-enters this handler with index 3, which passes the check, stores
 		' 1200 baud and redraws, so no store is needed here.
 		Combofbaud.SelectedIndex = 3
@@ -150,7 +147,7 @@ chkopt:
 		GoTo ok_pr2
 classnotinst:
 		x = "Protocol option is not installed"
-		discard = MsgBox(x, CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, MsgBoxStyle))
+		discard = MsgBox(x, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
 		' Reverting re-enters this handler with the old index, which is accepted and redrawn.
 		Comboprotocol.SelectedIndex = gtvIFPRTCL
 		Exit Sub
@@ -184,7 +181,7 @@ cbts1:
 			If Not (gtvPSVONTIM = 0) Then
 				x = "Power save cannot be used with this interface setting and has been "
 				x = x & "disabled in the main configuration menu."
-				discard = MsgBox(x, CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, MsgBoxStyle))
+				discard = MsgBox(x, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
 				gtvPSVONTIM = 0
 			End If
 		End If
@@ -203,7 +200,7 @@ cbts1:
 		Exit Sub
 snid_bad:
 		x = "Network I.D. must be in the range 0 to 65535"
-		discard = MsgBox(x, CType(MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly, MsgBoxStyle))
+		discard = MsgBox(x, MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
 		' Focus goes back to the box; the earlier gtvSYSID stays in force.
 		Textnetid.Focus()
 		Exit Sub

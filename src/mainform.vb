@@ -238,7 +238,7 @@ Friend Class MAINFORM
 	Private Sub MAINFORM_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		
 		
-		ProgressBar1.Visible = 0
+		ProgressBar1.Visible = False
 		
 		' The current directory at startup becomes the base for the datfiles folder and the
 		' defaults files.
@@ -867,8 +867,8 @@ CloseAndExit:
 		Dim X As Integer
 		
 		'set initial status
-		netmanbut.Enabled = 0
-		pingpongbut.Enabled = 0
+		netmanbut.Enabled = False
+		pingpongbut.Enabled = False
 		
 		Combodevtype.Items.Clear()
 		' Items are inserted at the DeviceList index, so the valid type refs must run unbroken
@@ -897,13 +897,13 @@ CloseAndExit:
 		initcomplete = 0
 		
 		'set image
-		ImagebrandFF.Visible = 0
-		ImageBrandSelrovo.Visible = 0
+		ImagebrandFF.Visible = False
+		ImageBrandSelrovo.Visible = False
 		' The large picture takes its image from ImageBrandSelrovo, which stays hidden as an
 		' image holder.
 		Imagebrand.Image = ImageBrandSelrovo.Image
-		Labeldevtype.Visible = 0
-		Labelcopyright.Visible = 0
+		Labeldevtype.Visible = False
+		Labelcopyright.Visible = False
         ' Loads an icon embedded in the assembly by name. Icon(Type, String) throws if the
         ' resource is missing.
         Icon = New System.Drawing.Icon(Me.GetType, "Selrovo.ico")
@@ -1111,11 +1111,11 @@ EndSysAddr:
 		' Alignment and serial number can be edited only under the factory profile. The notepad is
 		' always editable.
 		If gPROFILE <> conPROFFACT Then
-			Textalign.Enabled = 0
-			Textserno.Enabled = 0
+			Textalign.Enabled = False
+			Textserno.Enabled = False
 		Else
-			Textalign.Enabled = 1
-			Textserno.Enabled = 1
+			Textalign.Enabled = True
+			Textserno.Enabled = True
 		End If
 		
 		'initialisation complete
@@ -1168,9 +1168,9 @@ EndSysAddr:
 			If USBCommsEnabled = False Then
 				USBCommsEnabled = True
 				commsform.Show()
-				' Show creates the form and Visible = 0 hides it at once, so it stays open without
+				' Show creates the form and Visible = False hides it at once, so it stays open without
 				' being seen.
-				commsform.Visible = 0
+				commsform.Visible = False
 			End If
 		Else
 			If USBCommsEnabled = True Then

@@ -390,7 +390,7 @@ Module wa4wrrom
         ADDR = 96
         Do
             ROM = Int(ADDR / 256)
-            ROW = Int(CShort(ADDR And &HF0) / 16)
+            ROW = Int((ADDR And &HF0) / 16)
             COL = ADDR And &HF
             CHECKSUM = (CHECKSUM + ROMDAT(ROM, ROW, COL)) And &HFF
             ADDR = ADDR + 1
@@ -405,7 +405,7 @@ Module wa4wrrom
         ADDR = 28
         Do
             ROM = Int(ADDR / 256)
-            ROW = Int(CShort(ADDR And &HF0) / 16)
+            ROW = Int((ADDR And &HF0) / 16)
             COL = ADDR And &HF
             CHECKSUM = (CHECKSUM + ROMDAT(ROM, ROW, COL)) And &HFF
             ADDR = ADDR + 1
@@ -424,7 +424,7 @@ Module wa4wrrom
             For N = 0 To 5
                 ADDR = 512 + MBUSNO * 6 + N
                 ROM = Int(ADDR / 256)
-                ROW = Int(CShort(ADDR And &HFF) / 16)
+                ROW = Int((ADDR And &HFF) / 16)
                 COL = ADDR And &HF
                 ROMDAT(ROM, ROW, COL) = gtvRUTTAB(MBUSNO, N + 1)
             Next
@@ -433,7 +433,7 @@ Module wa4wrrom
         ADDR = 512
         Do
             ROM = Int(ADDR / 256)
-            ROW = Int(CShort(ADDR And &HF0) / 16)
+            ROW = Int((ADDR And &HF0) / 16)
             COL = ADDR And &HF
             CHECKSUM = (CHECKSUM + ROMDAT(ROM, ROW, COL)) And &HFF
             ADDR = ADDR + 1
