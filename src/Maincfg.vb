@@ -84,9 +84,7 @@ Friend Class Maincfg
 
         ' CheckState is stored as an Integer, so an unchecked box stores 0 and a checked box
         ' stores 1.
-        Dim CheckState As Integer = Checkdtrsden.CheckState
-
-        gtvSDEN = CheckState  'set dtr power off variable to check status
+        gtvSDEN = Checkdtrsden.CheckState  'set dtr power off variable to check status
 
     End Sub
 
@@ -95,10 +93,7 @@ Friend Class Maincfg
     '************************************************************
     Private Sub Checktxsden_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Checktxsden.CheckStateChanged
 
-
-        Dim CheckState As Integer = Checktxsden.CheckState
-
-        gtvTXSDEN = CheckState  'set tx saving variable to check status
+        gtvTXSDEN = Checktxsden.CheckState  'set tx saving variable to check status
 
     End Sub
 

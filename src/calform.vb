@@ -146,7 +146,6 @@ Friend Class Calform
         End If
     End Sub
     Private Sub teststart()
-        Dim st, r As String
         'Check if test has been selected
         If testsel = 0 Then
             x = "Please select a test first"
@@ -302,7 +301,6 @@ Friend Class Calform
     End Sub
     '
     Private Sub initcontrols()
-        Dim bf As Integer
         initcomplete = 0
         'Initialise channel switch combo
         Combochan.Items.Clear()
@@ -460,7 +458,7 @@ Friend Class Calform
         gRSSICHAN = Combochan.SelectedIndex + 1
     End Sub
     Private Sub tstmaxpow()
-        Dim st, st1, r, r1 As String
+        Dim st, r As String
         ' The bare header starts the test, and its reply carries the first reading.
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
@@ -481,7 +479,7 @@ Friend Class Calform
     End Sub
     ''
     Private Sub tsttxfreq()
-        Dim st, st1, r, r1, v As String
+        Dim st, st1, r As String
         Dim md As String
         Dim bfl As Integer
         st = ldtesthdr(testno)
@@ -717,7 +715,7 @@ Process:
     End Sub
     '
     Private Sub TstModBal()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         Dim md As String
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
@@ -861,7 +859,7 @@ SkipNext:
         BandFlags = Val("&h" + Mid(newval, 3, 2))
     End Sub
     Private Sub tsttxpow()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
         If comerr Then
@@ -1029,7 +1027,7 @@ SkipNext:
     End Sub
     '
     Private Sub tstpeakdev()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
         If comerr Then
@@ -1120,7 +1118,7 @@ EndTest:
     End Sub
     '
     Private Sub tstintmod()
-        Dim st, st1, r, r1, v As String
+        Dim st, st1, r, v As String
         Dim bfl As Integer
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
@@ -1279,7 +1277,7 @@ SkipNext:
         If gDEVTYPE = conZRMS Or gDEVTYPE = conZRMT Or gDEVTYPE = -1 Then BandFlags = Val("&h" + Mid(newval, 4, 2))
     End Sub
     Private Sub tstlip()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
         If comerr Then
@@ -1375,7 +1373,7 @@ EndTest:
     End Sub
     '
     Private Sub tstrssi()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         Dim v As Integer
         st = ldtesthdr(testno)
         r = CommsCommands.cmndreply(st)
@@ -1518,7 +1516,7 @@ SkipNext:
     End Sub
     '
     Private Sub tsttestrssi()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         st = ldtesthdr(testno)
         Dim v As String
         ' Channel is appended as 2 hex digits, e.g. channel 12 on test 10 sends ")T0A0C". All 80
@@ -1615,7 +1613,7 @@ EndTest:
     End Sub
     '
     Private Sub tsttemppsu()
-        Dim st, st1, r, r1 As String
+        Dim st, st1, r As String
         st = ldtesthdr(testno)
         ' This test expects a "00" argument after the header on every request.
         st = st & "00"
@@ -1687,7 +1685,7 @@ EndTest:
     '
     Private Function edittestdat(ByVal strx As String) As String
         'test for correct returned datastring
-        Dim v, req As Integer
+        Dim v As Integer
         Dim chck As Boolean
         Dim st As String
         edittestdat = ""

@@ -6,12 +6,6 @@ Imports Microsoft.VisualBasic.PowerPacks
 #End Region 
 
 Public Class userForm
-#Region " Class variables"
-
-    Dim x, y, z As String
-    Dim N As Integer
-#End Region 
-
 #Region "Form level routines"
 
     Private Sub userForm_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -25,9 +19,7 @@ Public Class userForm
 
     Private Sub Commandsubmit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Commandsubmit.Click
 
-        x = ""
-        y = Textuser.Text
-        gUSERNAME = y
+        gUSERNAME = Textuser.Text
 
         mycfgwrite()
         getprofile()
