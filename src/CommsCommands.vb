@@ -84,7 +84,7 @@ Module CommsCommands
         comerr = False
         ' Over USB the form is always non-modal. OpenModal only decides whether CloseComms leaves
         ' it visible.
-        If Module1.USBCommsEnabled Then
+        If Globals.USBCommsEnabled Then
             commsform.Visible = True
             If OpenModal Then
                 LeaveUSBVisible = True
@@ -108,7 +108,7 @@ Module CommsCommands
 
     Public Function CloseComms() As Boolean
 
-        If Module1.USBCommsEnabled Then
+        If Globals.USBCommsEnabled Then
             If Not (LeaveUSBVisible) Then
                 commsform.Visible = False
             End If
@@ -216,12 +216,12 @@ Module CommsCommands
                 commsform.Labelvers.Text = "Firmware Version " & fvs
                 commsform.Labelcompat.Text = "Compatibility Code " & cps
                 commsform.Labeldevice.Text = "Device Type " & pds
-                Module4.getdevtype()
-                ' Main firmware is accepted only when the product text equals Module1.devtype
+                BandsAndStack.getdevtype()
+                ' Main firmware is accepted only when the product text equals Globals.devtype
                 ' exactly.
-                If pds = Module1.devtype Then GoTo checkvariant
+                If pds = Globals.devtype Then GoTo checkvariant
                 msgs = "Connected device identifies itself as '" & pds & "', "
-                msgs = msgs & "But the current program selection is " & Module1.devtype & "."
+                msgs = msgs & "But the current program selection is " & Globals.devtype & "."
                 msgs = msgs & "The program selection must be changed to communicate "
                 msgs = msgs & "with this device."
                 MsgBox(msgs, MsgBoxStyle.Exclamation)
@@ -343,7 +343,7 @@ resetfailed:
             If LRECA = 0 Then phx1 = &H1C
             ' Outside the factory profile, records 0 and 1 collapse into one write of 0x60-0x7F.
             ' LRECA is forced to 1 so the loop resumes at record 2, and 0x00-0x5F is never sent.
-            If (Module1.gPROFILE <> conPROFFACT) And (LRECA <= 1) Then
+            If (Globals.gPROFILE <> conPROFFACT) And (LRECA <= 1) Then
                 phx1 = &H60
                 LRECA = 1
             End If
@@ -384,7 +384,7 @@ resetfailed:
         Next LRECA
 
         If RTABDIVERT = 1 Then GoTo TESTRADIORT
-        If Module1.gPROFILE <> conPROFFACT Then GoTo TESTRADIOCRC
+        If Globals.gPROFILE <> conPROFFACT Then GoTo TESTRADIOCRC
 
         'And now for the checksum if loading the CFG part of data
         STTCRC = &H1C
@@ -1224,7 +1224,7 @@ CRCEND:
         ' Earlier replies are cleared so a stale message cannot be taken as this reply.
         commsform.sSRXBUF = ""
 
-        If Module1.USBCommsEnabled Then
+        If Globals.USBCommsEnabled Then
             If USBComms.online Then
                 USBComms.sendtxdat(sttx & vbCr)
             End If

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Module Module2
+Module wa4rdrom
 	
 	Dim SBUF(5) As Integer
 	

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Module Module4
+Module BandsAndStack
 	
 	''' <summary>
 	''' Scratch variables shared by every routine in this module, including the loop counters N and

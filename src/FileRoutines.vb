@@ -1,4 +1,4 @@
-Module Module3
+Module FileRoutines
 
     '         File/program/config READ and WRITE routines
 

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Module Module1
+Module Globals
 	
 	Public Const conVERSION As String = "3.6"
 	Public Const conCOMPAT1 As Integer = 3 '0,1,2,3 for next update that needs device type check on open
