@@ -13,7 +13,6 @@ Friend Class commsform
         Dim bInheritHandle As Integer
     End Structure
     Public Shared cfSecurity As SECURITY_ATTRIBUTES
-    Public Const crlf As String = Chr(13) & Chr(10)
     <StructLayout(LayoutKind.Sequential, CharSet:=CharSet.Auto)> _
     Friend Class DEV_BROADCAST_DEVICEINTERFACE_1
         Friend dbcc_size As Integer
@@ -190,7 +189,7 @@ ShowReply:
     Private Sub commstext(ByVal strx As String, ByVal sttx As String)
         ' The second argument is shown on the top line and the first underneath, each cut to 30
         ' characters.
-        Text1.Text = VB.Left(sttx, 30) & crlf & VB.Left(strx, 30)
+        Text1.Text = VB.Left(sttx, 30) & vbCrLf & VB.Left(strx, 30)
         Text1.SelectionStart = 0
         Text1.SelectionLength = 0
     End Sub

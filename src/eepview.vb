@@ -28,9 +28,8 @@ Friend Class eepview
                     y = y + x + " "
                     COL = COL + 1
                 Loop Until COL > 15
-                ' COL is 16 once its loop ends, so (ROW - 1) * 16 + COL equals ROW * 16, the row's
-                ' first address. For example, ROM 1, ROW 2 gives 288, shown as 00120.
-                ADDR = ROM * 256 + (ROW - 1) * 16 + COL
+                ' The row's first address, for example ROM 1, ROW 2 gives 288, shown as 00120.
+                ADDR = ROM * 256 + ROW * 16
                 ADDRSTR = Hex(ADDR)
                 Do While Len(ADDRSTR) < 5
                     ADDRSTR = "0" + ADDRSTR
