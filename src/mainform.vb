@@ -325,7 +325,7 @@ Friend Class MAINFORM
     '
     Private Sub firmdnldbut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles firmdnldbut.Click
 
-        Dim lERR As Boolean
+        Dim lOK As Boolean
         Dim X0 As Integer
 
         '----------------------------------------------------------------
@@ -349,43 +349,43 @@ Friend Class MAINFORM
 
         '----------------------------------------------------------------
         ' enter bootloader mode
-        lERR = CommsCommands.OpenComms(Me, False)
+        lOK = CommsCommands.OpenComms(Me, False)
         ' OpenComms and docomms return True on success. Any False jumps to tidy, which only closes
         ' the port and shows no message.
-        If lERR = False Then GoTo tidy
+        If lOK = False Then GoTo tidy
 
         'trigger bootloader mode
         CommsCommands.CommsFunc = 1
-        lERR = docomms()
-        If lERR = False Then GoTo tidy
+        lOK = docomms()
+        If lOK = False Then GoTo tidy
 
         'get bootloader code sent
         If CommsCommands.BLMode = False Then
 
             ' Function 6 runs only if function 1 did not leave the radio in bootloader mode.
             CommsCommands.CommsFunc = 6
-            lERR = docomms()
-            If lERR = False Then GoTo tidy
+            lOK = docomms()
+            If lOK = False Then GoTo tidy
 
         End If
 
         '----------------------------------------------------------------
         ' erase old code
         CommsCommands.CommsFunc = 7
-        lERR = docomms()
-        If lERR = False Then GoTo tidy
+        lOK = docomms()
+        If lOK = False Then GoTo tidy
 
         '----------------------------------------------------------------
         ' program new code
         CommsCommands.CommsFunc = 8
-        lERR = docomms()
-        If lERR = False Then GoTo tidy
+        lOK = docomms()
+        If lOK = False Then GoTo tidy
 
         '----------------------------------------------------------------
         ' exit bootloader mode
         CommsCommands.CommsFunc = 1
-        lERR = docomms()
-        If lERR = False Then GoTo tidy
+        lOK = docomms()
+        If lOK = False Then GoTo tidy
 
         '----------------------------------------------------------------
         ' report an verification successful
@@ -559,11 +559,11 @@ tidy:
     '
     Public Sub progradbut_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles progradbut.Click
 		
-		Dim lERR As Boolean
+		Dim lOK As Boolean
 		
-		lERR = OpenComms(Me, False)
+		lOK = OpenComms(Me, False)
 		
-		If lERR = False Then GoTo tidy
+		If lOK = False Then GoTo tidy
 		
 		' The current settings are packed into the eeprom image before any comms function sends
 		' it. A failure here skips the transfer, but the comms port still closes.
@@ -571,13 +571,13 @@ tidy:
 		If suberr <> 0 Then GoTo tidy
 		
 		CommsFunc = 1
-		lERR = docomms()
-		If lERR = False Then GoTo tidy
+		lOK = docomms()
+		If lOK = False Then GoTo tidy
 		
 		'check if routing table is to be written
 		CommsFunc = 3
-		lERR = docomms()
-		If lERR = False Then GoTo tidy
+		lOK = docomms()
+		If lOK = False Then GoTo tidy
 		
 		' This mode, protocol and RTABEN test matches the one in readradbut. Keep the two in step
 		' so that a table written here is also read back.
@@ -587,8 +587,8 @@ tidy:
 				wrrtab()
 				
 				CommsFunc = 5
-				lERR = docomms()
-				If lERR = False Then GoTo tidy
+				lOK = docomms()
+				If lOK = False Then GoTo tidy
 			End If
 		End If
 		
@@ -606,7 +606,7 @@ tidy:
     '
     Public Sub readradbut_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles readradbut.Click
 
-        Dim lERR As Boolean
+        Dim lOK As Boolean
 
         If checkvars() Then
             ' comerr marks the read as not done when unsaved changes stop it.
@@ -639,9 +639,9 @@ tidy:
                 If gtvRTABEN = 0 Then GoTo endgetroutingtable
 
                 CommsFunc = 4
-                lERR = docomms()
+                lOK = docomms()
                 ' A failed transfer leaves the old buffer, which is then neither decoded nor saved.
-                If lERR = False Then GoTo CloseAndExit
+                If lOK = False Then GoTo CloseAndExit
                 RDRTAB()
                 If suberr <> 0 Then GoTo CloseAndExit
 
@@ -733,7 +733,7 @@ CloseAndExit:
     Public Sub savebut_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles savebut.Click
 
 
-        Dim counter As Integer
+        Dim lMSG As Integer
         Dim X1 As Integer
 
         Do
@@ -773,7 +773,7 @@ CloseAndExit:
             If XX <= 1 Then Exit Do
 
             x = "bad file name - " & x
-            counter = MsgBox(x, MsgBoxStyle.Exclamation, Nothing)
+            lMSG = MsgBox(x, MsgBoxStyle.Exclamation, Nothing)
 
 
         Loop
