@@ -12,9 +12,6 @@ Friend Class Maincfg
     Private maxpow As Single
     Private initcomplete As Integer
     Private discard As Integer
-    Private udobj, textobj As Object
-    Private textscale As Integer
-    Private storedval As Integer
     Private savedpsvon As Integer
     Private savedlcktim As Integer
 

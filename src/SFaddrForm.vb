@@ -2,7 +2,6 @@ Friend Class SFaddrForm
 	Inherits System.Windows.Forms.Form
     Dim N As Integer
     Dim M As Integer
-    Dim P As Integer
     Dim x As String
     Dim initcomplete As Integer
     Dim MySFLabels(32) As System.Windows.Forms.Label
