@@ -86,7 +86,7 @@ Module FileRoutines
             x = x & ") then select OK to continue reading the "
             x = x & "file."
             XX = MsgBox(x, MsgBoxStyle.OkCancel)
-            If XX <> 1 Then
+            If XX <> MsgBoxResult.Ok Then
                 suberr = 1
                 GoTo FILEREAD_Close
             End If
