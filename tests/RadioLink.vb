@@ -35,7 +35,11 @@ Public Class RadioLink
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If silenced Then Process.Start("pkill", "-KILL -P " & socat.Id).WaitForExit()
-        If Not socat.HasExited Then socat.Kill()
+        Try
+            If Not socat.HasExited Then socat.Kill()
+        Catch ex As InvalidOperationException
+            ' socat ended on its own between the check and the kill, as its radio was killed above.
+        End Try
         socat.WaitForExit()
         File.Delete(Link)
     End Sub
