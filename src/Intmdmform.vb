@@ -346,8 +346,8 @@ snid_bad:
 		Next N
 		Comboprotocol.Items.Clear()
 		' The list always has 12 rows so SelectedIndex equals the stored protocol code. ZRT450,
-		' ZRT485, ZRMS and ZRMT get "-" placeholders at 1 and 4, which the protocol handler rejects with a
-		' beep; type -1 gets only transparent and the list is disabled.
+		' ZRT485, ZRMS and ZRMT get "-" placeholders at 1 and 4, which the protocol handler rejects
+		' with a beep; type -1 gets only transparent and the list is disabled.
 		If (gDEVTYPE <> conZRT450) And _
 		   (gDEVTYPE <> conZRT485) And _
 		   (gDEVTYPE <> -1) And _
